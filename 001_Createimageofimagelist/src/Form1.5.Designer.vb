@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents optstr_Waku_Position0 As RadioButton
+    Friend WithEvents optstr_Waku_Position2 As RadioButton
+    Friend WithEvents optOutput_Image_Format5 As RadioButton
+    Friend WithEvents GroupBox10 As GroupBox
+    Friend WithEvents optExcel_Shape_Waku_Flg1 As RadioButton
+    Friend WithEvents optExcel_Shape_Waku_Flg0 As RadioButton
+    Friend WithEvents Label27 As Label
+    Friend WithEvents numthumbnail_Blank_Space As NumericUpDown
+    Friend WithEvents GroupBox11 As GroupBox
+    Friend WithEvents chkBikouRan_Flg As CheckBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents numBikouRan_width As NumericUpDown
+    Friend WithEvents Label29 As Label
+    Friend WithEvents numBikouRan_Rows As NumericUpDown
+    Friend WithEvents Label31 As Label
+    Friend WithEvents numBikouRan_Bold As NumericUpDown
+    Friend WithEvents PhotoReportFormToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GroupBox12 As GroupBox
+    Friend WithEvents optTategaki_Rotate_Flg0 As RadioButton
+    Friend WithEvents optTategaki_Rotate_Flg1 As RadioButton
+    Friend WithEvents FourFrameCartoonFormToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Column2ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Column1ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UseWizardToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button9 As Button
+    Friend WithEvents TabControl2 As TabControl
+    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents TabPage7 As TabPage
+    Friend WithEvents TabPage8 As TabPage
+    Friend WithEvents TabPage9 As TabPage
+    Friend WithEvents TabControl3 As TabControl
+    Friend WithEvents TabPage10 As TabPage
+    Friend WithEvents TabPage11 As TabPage
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents chkBlankImage_Flg As CheckBox
+    Friend WithEvents chkthumbnail_Grayscale As CheckBox
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents grpAdvancedSetting As GroupBox
+    Friend WithEvents grpCreationWizard As GroupBox
+    Friend WithEvents btnPreview2 As Button
+    Friend WithEvents Button10 As Button
+    Friend WithEvents GroupBox13 As GroupBox
+    Friend WithEvents btnA4 As Button
+    Friend WithEvents Button12 As Button
+    Friend WithEvents btnInitialSetting As Button
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As ToolStripStatusLabel
+End Class

@@ -1,0 +1,51 @@
+Partial Public Class frmWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents tabNo2 As TabPage
+    Friend WithEvents tabNo3 As TabPage
+    Friend WithEvents tabNo1 As TabPage
+    Friend WithEvents tabNo4 As TabPage
+    Friend WithEvents tabNo5 As TabPage
+    Friend WithEvents btnNext As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Button1 As Button
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Button8 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Button7 As Button
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents ListBox1 As ListBox
+    Friend WithEvents btnFolder_search_Stop_Flg As Button
+    Friend WithEvents Label4 As Label
+    Friend WithEvents RadioButton3 As RadioButton
+    Friend WithEvents RadioButton2 As RadioButton
+    Friend WithEvents RadioButton1 As RadioButton
+    Friend WithEvents RadioButton4 As RadioButton
+    Friend WithEvents RadioButton5 As RadioButton
+    Friend WithEvents RadioButton6 As RadioButton
+    Friend WithEvents RadioButton7 As RadioButton
+    Friend WithEvents btnPreview As Button
+    Friend WithEvents btnBack As Button
+    Friend WithEvents btnCancel As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents numthumbnail_Blank_Space As NumericUpDown
+    Friend WithEvents numBorder As NumericUpDown
+    Friend WithEvents numHeight As NumericUpDown
+    Friend WithEvents numWidth As NumericUpDown
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnPreview2 As Button
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents numOutput_tate As NumericUpDown
+    Friend WithEvents numOutput_yoko As NumericUpDown
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents GroupBox11 As GroupBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents numBikouRan_Bold As NumericUpDown
+    Friend WithEvents numBikouRan_width As NumericUpDown
+    Friend WithEvents Label29 As Label
+    Friend WithEvents numBikouRan_Rows As NumericUpDown
+    Friend WithEvents chkBikouRan_Flg As CheckBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents btnOutput_Background_Color As Button
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents rdothumbnail_Zomm_Flg2 As RadioButton
+    Friend WithEvents rdothumbnail_Zomm_Flg1 As RadioButton
+    Friend WithEvents rdothumbnail_Zomm_Flg0 As RadioButton
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents rdowaku_info_str_Flg2 As RadioButton
+    Friend WithEvents rdowaku_info_str_Flg1 As RadioButton
+    Friend WithEvents rdowaku_info_str_Flg3 As RadioButton
+    Friend WithEvents rdowaku_info_str_Flg0 As RadioButton
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents optthumbnail_Info_Flg2 As RadioButton
+    Friend WithEvents optthumbnail_Info_Flg3 As RadioButton
+    Friend WithEvents optthumbnail_Info_Flg1 As RadioButton
+    Friend WithEvents optthumbnail_Info_Flg0 As RadioButton
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Button9 As Button
+    Friend WithEvents Button10 As Button
+    Friend WithEvents GroupBox9 As GroupBox
+    Friend WithEvents optstr_Waku_Position1 As RadioButton
+    Friend WithEvents optstr_Waku_Position0 As RadioButton
+    Friend WithEvents optstr_Waku_Position2 As RadioButton
+    Friend WithEvents GroupBox7 As GroupBox
+    Friend WithEvents optstr_Inner_Position1 As RadioButton
+    Friend WithEvents optstr_Inner_Position0 As RadioButton
+    Friend WithEvents optstr_Inner_Position8 As RadioButton
+    Friend WithEvents optstr_Inner_Position7 As RadioButton
+End Class

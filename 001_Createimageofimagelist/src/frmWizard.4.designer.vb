@@ -1,0 +1,50 @@
+Partial Class frmWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents optstr_Inner_Position6 As System.Windows.Forms.RadioButton
+    Friend WithEvents optstr_Inner_Position5 As System.Windows.Forms.RadioButton
+    Friend WithEvents optstr_Inner_Position4 As System.Windows.Forms.RadioButton
+    Friend WithEvents optstr_Inner_Position3 As System.Windows.Forms.RadioButton
+    Friend WithEvents optstr_Inner_Position2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents optTategaki_Rotate_Flg0 As System.Windows.Forms.RadioButton
+    Friend WithEvents optTategaki_Rotate_Flg1 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents optOutput_Overwrite_Save_Flg2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Overwrite_Save_Flg1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Overwrite_Save_Flg0 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkExifOrientation_Flg As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOutput_Tatenaga_Rotate_Flg As System.Windows.Forms.CheckBox
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents txtSaveFileCName As System.Windows.Forms.TextBox
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents txtOutput_Path As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents NumPDF_Output_Version_Flg As System.Windows.Forms.NumericUpDown
+    Friend WithEvents trkJpg_Quality_Flg As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents optOutput_Image_Format4 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Image_Format3 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Image_Format2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Image_Format1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Image_Format5 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Image_Format0 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents chkShitaziToka As System.Windows.Forms.CheckBox
+    Friend WithEvents grpTitle_Draw_Flg As System.Windows.Forms.GroupBox
+    Friend WithEvents optTitle_Draw_Page0 As System.Windows.Forms.RadioButton
+    Friend WithEvents optTitle_Draw_Page1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optTitle_Draw_Page2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents btnTitle_Draw_Color As System.Windows.Forms.Button
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents btnTitle_Draw_Font As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTitle_Draw_Text As TextBox
+    Friend WithEvents chkTitle_Draw_Flg As CheckBox
+    Friend WithEvents panelTitle_Draw_Flg As Panel
+    Friend WithEvents RadioButton8 As RadioButton
+    Friend WithEvents btnPreview3 As Button
+    Friend WithEvents GroupBox10 As GroupBox
+    Friend WithEvents optExcel_Shape_Waku_Flg1 As RadioButton
+    Friend WithEvents optExcel_Shape_Waku_Flg0 As RadioButton
+    Friend WithEvents Button13 As Button
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents optOutput_Sort_Flg6 As RadioButton
+    Friend WithEvents optOutput_Sort_Flg5 As RadioButton
+    Friend WithEvents optOutput_Sort_Flg4 As RadioButton
+    Friend WithEvents optOutput_Sort_Flg3 As RadioButton
+    Friend WithEvents optOutput_Sort_Flg2 As RadioButton
+    Friend WithEvents optOutput_Sort_Flg1 As RadioButton
+    Friend WithEvents optOutput_Sort_Flg0 As RadioButton
+    Friend WithEvents chkOutput_Image_90Rotate_Flg As CheckBox
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents TabControl2 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label43 As Label
+    Friend WithEvents TabControl3 As TabControl
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents TabControl4 As TabControl
+    Friend WithEvents TabPage7 As TabPage
+    Friend WithEvents TabPage8 As TabPage
+    Friend WithEvents TabPage9 As TabPage
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents chkthumbnail_Grayscale As CheckBox
+    Friend WithEvents numBlank_SpaceR As NumericUpDown
+    Friend WithEvents numBlank_SpaceL As NumericUpDown
+    Friend WithEvents numBlank_SpaceB As NumericUpDown
+    Friend WithEvents Label44 As Label
+    Friend WithEvents numBlank_SpaceT As NumericUpDown
+    Friend WithEvents Label45 As Label
+    Friend WithEvents Label46 As Label
+    Friend WithEvents Label47 As Label
+    Friend WithEvents Label48 As Label
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label51 As Label
+    Friend WithEvents Label49 As Label
+    Friend WithEvents optOutput_Image_Format6 As RadioButton
+    Friend WithEvents Button3 As Button
+    Friend WithEvents numthumbnail_Rinkaku_color_width As NumericUpDown
+    Friend WithEvents Label53 As Label
+End Class

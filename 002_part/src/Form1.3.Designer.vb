@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblOutputImage_Count As System.Windows.Forms.Label
+    Friend WithEvents ヘルプToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReadmeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ご利用者様向けの説明書ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents optOutput_Overwrite_Save_Flg2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Overwrite_Save_Flg1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optOutput_Overwrite_Save_Flg0 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkMsgbox_Show_Flg As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBlankImage_Flg As System.Windows.Forms.CheckBox
+    Friend WithEvents trkJpg_Quality_Flg As System.Windows.Forms.NumericUpDown
+    Friend WithEvents optOutput_Image_Format4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents NumPDF_Output_Version_Flg As System.Windows.Forms.NumericUpDown
+    Friend WithEvents 付属機能ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 画像を指定してPDFに変換するToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents フォルダにある画像をそのままPDFに変換するToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnsnap_Date_Caption_Color As System.Windows.Forms.Button
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents ファイル選択ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents フォルダ内の画像を選択ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdowaku_info_str_Flg2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdowaku_info_str_Flg1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdowaku_info_str_Flg0 As System.Windows.Forms.RadioButton
+    Friend WithEvents 基本設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents サイズToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents A4サイズToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents B5サイズToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 初期設定サイズToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents optSmoothingMode_Flg2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optSmoothingMode_Flg0 As System.Windows.Forms.RadioButton
+    Friend WithEvents optSmoothingMode_Flg1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents 詳細リストから作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optthumbnail_Info_Flg3 As System.Windows.Forms.RadioButton
+    Friend WithEvents numFont_Height_Max_Rate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents optstr_Inner_Position1 As System.Windows.Forms.RadioButton
+End Class

@@ -216,4 +216,231 @@ Partial Public Class Form1
         PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
+    Private Sub Main_Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' While this is True the value and check handlers return at once, so filling the
+        ' controls from the saved settings neither writes them back nor recounts.
+        form_Open_Flg = True
+
+        Try
+            Me.Text = Application.ProductName & " " & My.Application.Info.Version.ToString()
+            Me.Icon = My.Resources._2012_08_24_tsu_122
+        Catch ex As Exception
+            Me.Text = "画像一覧の画像を作成するソフト"
+        End Try
+
+        'WebP は 64bit で libwebp が呼び出せる時のみ
+        Webp_dll_x64_flg = Environment.Is64BitProcess AndAlso Webp_dll_Check()
+
+        ' Settings must be loaded before the controls below are filled from them.
+        INI_Save_Load(False)
+
+        Font_Change_Sub(Me, Mono_Runtime_FontName)
+        If English_lang_Flg = True Then Text_English_Change(Me)
+
+        Value_Overflow_Range_Check_Set(thumbnail_width, numWidth, 240)
+        Value_Overflow_Range_Check_Set(thumbnail_height, numHeight, 180)
+        Value_Overflow_Range_Check_Set(thumbnail_border, numBorder, 3)
+        Value_Overflow_Range_Check_Set(thumbnail_Blank_Space, numthumbnail_Blank_Space, 0)
+        Value_Overflow_Range_Check_Set(Blank_SpaceT, numBlank_SpaceT, 0)
+        Value_Overflow_Range_Check_Set(Blank_SpaceB, numBlank_SpaceB, 0)
+        Value_Overflow_Range_Check_Set(Blank_SpaceL, numBlank_SpaceL, 0)
+        Value_Overflow_Range_Check_Set(Blank_SpaceR, numBlank_SpaceR, 0)
+        chkShitaziToka.Checked = (thumbnail_toka_Flg = 1)
+        chkthumbnail_Grayscale.Checked = (thumbnail_Grayscale = 1)
+
+        btnOutput_Background_Color.BackColor = Output_Background_Color
+
+        chkOutput_Tatenaga_Rotate_Flg.Checked = (Output_Tatenaga_Rotate_Flg = 1)
+        chkOutput_Image_90Rotate_Flg.Checked = (Output_Image_90Rotate_Flg = 1)
+        chkExifOrientation_Flg.Checked = (ExifOrientation_Flg = 1)
+
+        ' Saved values outside the valid range are reset to a default first, so exactly one radio
+        ' button in each group ends up checked.
+        If thumbnail_Info_Flg < 0 OrElse thumbnail_Info_Flg > 3 Then thumbnail_Info_Flg = 1
+        optthumbnail_Info_Flg0.Checked = (thumbnail_Info_Flg = 0)
+        optthumbnail_Info_Flg1.Checked = (thumbnail_Info_Flg = 1)
+        optthumbnail_Info_Flg2.Checked = (thumbnail_Info_Flg = 2)
+        optthumbnail_Info_Flg3.Checked = (thumbnail_Info_Flg = 3)
+
+        If Tategaki_Rotate_Flg <> 1 Then Tategaki_Rotate_Flg = 0
+        optTategaki_Rotate_Flg0.Checked = (Tategaki_Rotate_Flg = 0)
+        optTategaki_Rotate_Flg1.Checked = (Tategaki_Rotate_Flg = 1)
+
+        If waku_info_str_Flg < 0 OrElse waku_info_str_Flg > 3 Then waku_info_str_Flg = 0
+        rdowaku_info_str_Flg0.Checked = (waku_info_str_Flg = 0)
+        rdowaku_info_str_Flg1.Checked = (waku_info_str_Flg = 1)
+        rdowaku_info_str_Flg2.Checked = (waku_info_str_Flg = 2)
+        rdowaku_info_str_Flg3.Checked = (waku_info_str_Flg = 3)
+        GroupBox7.Visible = (waku_info_str_Flg = 0 And thumbnail_Info_Flg <> 0)
+        GroupBox9.Visible = ((waku_info_str_Flg = 1 Or waku_info_str_Flg = 2 Or waku_info_str_Flg = 3) And thumbnail_Info_Flg <> 0)
+        ' Style 3 has no frame, so border width and spacing are disabled.
+        numBorder.Enabled = waku_info_str_Flg <> 3
+        numthumbnail_Blank_Space.Enabled = waku_info_str_Flg <> 3
+
+        If str_Inner_Position < 0 OrElse str_Inner_Position > 8 Then str_Inner_Position = 0
+        For ii As Byte = 0 To 8
+            DirectCast(Me.Controls.Find("optstr_Inner_Position" & ii.ToString(), True)(0), RadioButton).Checked = (str_Inner_Position = ii)
+        Next
+
+        If str_Waku_Position < 0 OrElse str_Waku_Position > 2 Then str_Waku_Position = 0
+        optstr_Waku_Position0.Checked = (str_Waku_Position = 0)
+        optstr_Waku_Position1.Checked = (str_Waku_Position = 1)
+        optstr_Waku_Position2.Checked = (str_Waku_Position = 2)
+
+        If thumbnail_Zomm_Flg < 0 OrElse thumbnail_Zomm_Flg > 2 Then thumbnail_Zomm_Flg = 0
+        rdothumbnail_Zomm_Flg0.Checked = (thumbnail_Zomm_Flg = 0)
+        rdothumbnail_Zomm_Flg1.Checked = (thumbnail_Zomm_Flg = 1)
+        rdothumbnail_Zomm_Flg2.Checked = (thumbnail_Zomm_Flg = 2)
+
+        Label15.BackColor = thumbnail_border_color
+
+        Label19.ForeColor = thumbnail_Info_color
+        btnsnap_Date_Caption_Color.BackColor = thumbnail_Info_color
+        btnthumbnail_Rinkaku_color.BackColor = thumbnail_Rinkaku_color
+        Value_Overflow_Range_Check_Set(thumbnail_Rinkaku_color_width, numthumbnail_Rinkaku_color_width, 0)
+        Label19.Font = thumbnail_Info_font
+        ' Only the preview label is capped at 26 points so it stays readable. The stored font
+        ' keeps its real size.
+        If thumbnail_Info_font.Size > 26 Then Label19.Font = New Font(thumbnail_Info_font.Name, 26, thumbnail_Info_font.Style)
+
+        If Mono_Runtime_Flg Then
+            ' Under Mono only formats 0 and 3 are offered. A saved 1, 2 or 4 is switched to 3 and
+            ' those buttons are disabled.
+            Select Case Output_Image_Format
+                Case 1, 2, 4
+                    Output_Image_Format = 3
+            End Select
+            For ii As Byte = 1 To 4
+                If ii = 3 Then Continue For
+                DirectCast(Me.Controls.Find("optOutput_Image_Format" & ii.ToString(), True)(0), RadioButton).Enabled = False
+            Next
+        End If
+        If Output_Image_Format < 0 OrElse Output_Image_Format > 6 Then Output_Image_Format = 1
+        ' WebP needs libwebp.
+        If Output_Image_Format = 6 AndAlso Not Webp_dll_x64_flg Then Output_Image_Format = 1
+        optOutput_Image_Format6.Enabled = Webp_dll_x64_flg
+        For ii As Byte = 0 To 6
+            DirectCast(Me.Controls.Find("optOutput_Image_Format" & ii.ToString(), True)(0), RadioButton).Checked = (Output_Image_Format = ii)
+        Next
+        ' Transparency can be set only for formats 3 and 6.
+        chkShitaziToka.Enabled = (Output_Image_Format = 3 Or Output_Image_Format = 6)
+        chkDirect_bmp_output.Enabled = Output_Image_Format = 0
+        If Output_Image_Format <> 0 Then Direct_bmp_output = 0
+        chkDirect_bmp_output.Checked = (Direct_bmp_output = 1)
+        btnOutput_Background_Color.Enabled = Not (thumbnail_toka_Flg = 1 And
+                                                  Not (waku_info_str_Flg = 3) And
+                                                  (Output_Image_Format = 3 Or Output_Image_Format = 6))
+        Label26.Enabled = btnOutput_Background_Color.Enabled
+        rdowaku_info_str_Flg3.Enabled = Not (Output_Image_Format = 5 Or Tategaki_Rotate_Flg = 1)
+
+        If Excel_Shape_Waku_Flg <> 1 Then Excel_Shape_Waku_Flg = 0
+        optExcel_Shape_Waku_Flg0.Checked = (Excel_Shape_Waku_Flg = 0)
+        optExcel_Shape_Waku_Flg1.Checked = (Excel_Shape_Waku_Flg = 1)
+
+        Value_Overflow_Range_Check_Set(Output_width, numOutput_width, 1200)
+        Value_Overflow_Range_Check_Set(Output_height, numOutput_height, 1800)
+
+        ' Falls back to the desktop when the saved output folder no longer exists.
+        If IO.Directory.Exists(Output_Path) = False Then
+            Output_Path = desktop_path
+        End If
+        txtOutput_Path.Text = Output_Path
+        ToolStripStatusLabel3.Text = "OutDir : " & If(Path.IsPathRooted(Output_Path), Output_Path, Path.GetFileName(Output_Path))
+        chkCreate_subdir_and_save_flg.Checked = (Create_subdir_and_save_flg = 1)
+
+        Value_Overflow_Range_Check_Set(Jpg_Quality_Flg, trkJpg_Quality_Flg, 75)
+        ' The quality setting applies only to formats 1, 4 and 5.
+        trkJpg_Quality_Flg.Enabled = Output_Image_Format = 1 Or Output_Image_Format = 4 Or Output_Image_Format = 5
+        Label11.Enabled = trkJpg_Quality_Flg.Enabled
+
+        txtSaveFileCName.Text = SaveFileCName
+
+        If Output_Sort_Flg < 0 OrElse Output_Sort_Flg > 6 Then Output_Sort_Flg = 0
+        For ii As Byte = 0 To 6
+            DirectCast(Me.Controls.Find("optOutput_Sort_Flg" & ii.ToString(), True)(0), RadioButton).Checked = (Output_Sort_Flg = ii)
+        Next
+
+        If Output_Overwrite_Save_Flg < 0 OrElse Output_Overwrite_Save_Flg > 2 Then Output_Overwrite_Save_Flg = 0
+        optOutput_Overwrite_Save_Flg0.Checked = (Output_Overwrite_Save_Flg = 0)
+        optOutput_Overwrite_Save_Flg1.Checked = (Output_Overwrite_Save_Flg = 1)
+        optOutput_Overwrite_Save_Flg2.Checked = (Output_Overwrite_Save_Flg = 2)
+
+        '縮小処理モード
+        If SmoothingMode_Flg < 0 OrElse SmoothingMode_Flg > 2 Then SmoothingMode_Flg = 0
+        optSmoothingMode_Flg0.Checked = (SmoothingMode_Flg = 0)
+        optSmoothingMode_Flg1.Checked = (SmoothingMode_Flg = 1)
+        optSmoothingMode_Flg2.Checked = (SmoothingMode_Flg = 2)
+
+        chkMsgbox_Show_Flg.Checked = (Msgbox_Show_Flg = 1)
+
+        chkBlankImage_Flg.Checked = (BlankImage_Flg = 1)
+
+        Value_Overflow_Range_Check_Set(Font_Height_Max_Rate, numFont_Height_Max_Rate, 20)
+
+        If PDF_Output_Version_Flg < 0 OrElse PDF_Output_Version_Flg > 4 Then PDF_Output_Version_Flg = 2
+        Try
+            ' Maps the stored flag 0..4 to a version number 1.3..1.7.
+            NumPDF_Output_Version_Flg.Value = 1 + ((PDF_Output_Version_Flg + 3) * 0.1D)
+        Catch ex As Exception
+            PDF_Output_Version_Flg = 2
+            NumPDF_Output_Version_Flg.Value = 1.5D
+        End Try
+        NumPDF_Output_Version_Flg.Enabled = (Output_Image_Format = 4)
+        Label17.Enabled = (Output_Image_Format = 4)
+
+        chkTitle_Draw_Flg.Checked = (Title_Draw_Flg = 1)
+        grpTitle_Draw_Flg.Enabled = chkTitle_Draw_Flg.Checked
+        txtTitle_Draw_Text.Text = Title_Draw_Text
+        If Title_Draw_Page < 0 OrElse Title_Draw_Page > 2 Then Title_Draw_Page = 1
+        For jj As Byte = 0 To 2
+            DirectCast(Me.Controls.Find("optTitle_Draw_Page" & jj.ToString(), True)(0), RadioButton).Checked = (Title_Draw_Page = jj)
+        Next
+        btnTitle_Draw_Color.BackColor = Title_Draw_Color
+
+        chkBikouRan_Flg.Checked = (BikouRan_Flg = 1)
+        Value_Overflow_Range_Check_Set(BikouRan_width, numBikouRan_width, 150)
+        Value_Overflow_Range_Check_Set(BikouRan_Rows, numBikouRan_Rows, 5)
+        Value_Overflow_Range_Check_Set(BikouRan_Bold, numBikouRan_Bold, 1)
+        numBikouRan_width.Enabled = chkBikouRan_Flg.Checked
+        numBikouRan_Rows.Enabled = chkBikouRan_Flg.Checked
+        numBikouRan_Bold.Enabled = chkBikouRan_Flg.Checked
+
+        ' Both buttons are enabled first; the count below disables them again when no thumbnail
+        ' fits.
+        Button1.Enabled = True
+        Button4.Enabled = True
+
+        If Mono_Runtime_Flg Then
+            ' Under Mono, drag and drop and the list features are turned off, and the texts point
+            ' users to the buttons instead.
+            Me.AllowDrop = False
+            Label13.Text = "一覧にしたい画像を画面下に配置したボタンをクリックして選択してください。"
+            Button8.Enabled = False
+            UseListStripMenuItem.Visible = False
+            ExtraToolStripMenuItem.Visible = False
+        End If
+
+        OutputImage_Count()
+
+        ' Command-line files are processed only on a first load. If processing succeeds, the form
+        ' closes straight away without showing the settings.
+        If ReLoad_Flg = False Then
+            'ドラッグアンドドロップされたファイル一覧の取得
+            Dim args As String() = My.Application.CommandLineArgs.ToArray()
+            If args.Length > 0 Then
+                If File_List_Check_and_Start(args, False, False, Me) Then
+                    Me.Close()
+                    Exit Sub
+                End If
+            End If
+        End If
+
+        form_Open_Flg = False
+    End Sub
+
+    Private Sub File_Reading_Err_Msg()
+        MessageBox.Show(If(English_lang_Flg, "Failed to read the files.", "ファイルの読み取りに失敗しました。"),
+                        If(English_lang_Flg, "Reading failed", "ファイル読み取り失敗"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+    End Sub
+
 End Class

@@ -477,7 +477,7 @@ File_List_Check_and_Start_err:
 
                 ' Splitting on "a" gives the list of characters to strip from the name, so the
                 ' letter "a" itself is never removed. Example: "a:b?c" becomes "abc".
-                For Each fc As String In ("\a/a,a;a:a*a?a" & Convert.ToChar(34) & "a<a>a" & Convert.ToChar(124) & "a%a#a!a&a" & Convert.ToChar(39) & "a@a" & Convert.ToChar(13) & "a" & Convert.ToChar(10) & "a" & Convert.ToChar(0) & "a：a" & Convert.ToChar(255) & "a~a" & Convert.ToChar(254) & "a'a" & Convert.ToChar(63)).Split(CChar("a"), StringSplitOptions.None)
+                For Each fc As String In ("\a/a,a;a:a*a?a" & Convert.ToChar(34) & "a<a>a" & Convert.ToChar(124) & "a%a#a!a&a" & Convert.ToChar(39) & "a@a" & Convert.ToChar(13) & "a" & Convert.ToChar(10) & "a" & Convert.ToChar(0) & "a：a" & Convert.ToChar(255) & "a~a" & Convert.ToChar(254) & "a'a" & Convert.ToChar(63)).Split({CChar("a")}, StringSplitOptions.None)
                     If new_str.IndexOf(fc) >= 0 Then
                         new_str = new_str.Replace(fc, "")
                     End If

@@ -510,7 +510,7 @@ Module modThumbnail
 
                 ' The caption uses 40% of the configured font size so it fits the thin strip.
                 ' Taller text is clipped by the strip bitmap.
-                Dim UseFont As New Font(modINI.thumbnail_Info_font.Name, modINI.thumbnail_Info_font.Size * 0.4, modINI.thumbnail_Info_font.Style)
+                Dim UseFont As New Font(modINI.thumbnail_Info_font.Name, CSng(modINI.thumbnail_Info_font.Size * 0.4), modINI.thumbnail_Info_font.Style)
 
                 Dim StrSz As SizeF = thumbnail.MeasureString(Info_Str, UseFont)
                 Dim pos_left As Integer = 0

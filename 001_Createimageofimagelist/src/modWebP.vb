@@ -28,6 +28,19 @@ Module modWebP
     Public Webp_dll_x64_flg As Boolean = False
 
     ''' <summary>
+    ''' True when libwebp can be called.
+    ''' </summary>
+    Public Function Webp_dll_Check() As Boolean
+        Try
+            Dim width As Integer, height As Integer
+            WebPGetInfo(IntPtr.Zero, 0, width, height)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Encodes at quality 80. Format32bppArgb is stored as B,G,R,A bytes per pixel, the order
     ''' WebPEncodeBGRA expects.
     ''' </summary>

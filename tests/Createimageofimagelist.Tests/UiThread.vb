@@ -1,0 +1,89 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's code on one STA thread for the whole test run, as its own UI thread would:
+''' the default form instances (Form1, frmWizard ...) belong to that thread. A WinForms timer on
+''' that thread answers the modal dialogs that the code opens and records their texts.
+''' </summary>
+Friend Module UiThread
+    ''' <summary>The program's default form instances, as its own code sees them.</summary>
+    Public ReadOnly Property Forms As Create_image_of_image_list.My.MyProject.MyForms
+        Get
+            Return Create_image_of_image_list.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private Worker As Thread
+
+    ''' <summary>Texts of the message boxes answered during the last Run.</summary>
+    Public Shown As New List(Of String)
+
+    ''' <summary>
+    ''' What to do with each modal dialog, in order: a DialogResult closes a message box with it;
+    ''' an Action(Of Form) handles a form shown modally (and must close it).
+    ''' </summary>
+    Private Answers As New Queue(Of Object)
+
+    Public Sub Run(body As Action, ParamArray answersInOrder As Object())
+        If Worker Is Nothing Then
+            Worker = New Thread(Sub()
+                                    For Each a In Work.GetConsumingEnumerable()
+                                        a()
+                                    Next
+                                End Sub)
+            Worker.SetApartmentState(ApartmentState.STA)
+            Worker.IsBackground = True
+            Worker.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim(False)
+            Work.Add(Sub()
+                         Shown.Clear()
+                         Answers = New Queue(Of Object)(answersInOrder)
+                         Using t As New System.Windows.Forms.Timer With {.Interval = 50}
+                             AddHandler t.Tick, AddressOf Answer_Tick
+                             t.Start()
+                             Try
+                                 body()
+                                 Application.DoEvents()
+                             Catch ex As Exception
+                                 failure = ex
+                             End Try
+                             t.Stop()
+                         End Using
+                         done.Set()
+                     End Sub)
+            If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the program's thread did not come back")
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("on the program's thread", failure)
+    End Sub
+
+    Private Sub Answer_Tick(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.OfType(Of Form).ToArray
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If f.GetType.Name = "MessageBoxForm" Then
+                Shown.Add(Message_Text(f))
+                Dim result As DialogResult = DialogResult.OK
+                If Answers.Count > 0 AndAlso TypeOf Answers.Peek Is DialogResult Then result = CType(Answers.Dequeue, DialogResult)
+                f.DialogResult = result
+                f.Close()
+            ElseIf Answers.Count > 0 AndAlso TypeOf Answers.Peek Is Action(Of Form) Then
+                CType(Answers.Dequeue, Action(Of Form))(f)
+            Else
+                f.DialogResult = DialogResult.Cancel
+                f.Close()
+            End If
+            Exit For
+        Next
+    End Sub
+
+    ''' <summary>Mono's message box keeps its text in a private field.</summary>
+    Private Function Message_Text(f As Form) As String
+        For Each fi In f.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower.Contains("text") Then Return CStr(fi.GetValue(f))
+        Next
+        Return f.Text
+    End Function
+End Module

@@ -410,7 +410,7 @@ Partial Public Class Form1
         Pircture1_Preview()
     End Sub
 
-    Private Sub 終了ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+    Private Sub 終了ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click, Button10.Click
         Close()
     End Sub
 
@@ -474,7 +474,10 @@ Partial Public Class Form1
         If Not IsHandleCreated Then Exit Sub
         Msgbox_Show_Flg = CByte(If(chkMsgbox_Show_Flg.Checked, 1, 0))
     End Sub
-    Private Sub chkBlankImage_Flg_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBlankImage_Flg_CheckedChanged(sender As Object, e As EventArgs) Handles chkBlankImage_Flg.CheckedChanged
+        If form_Open_Flg Then Exit Sub
+        If Not IsHandleCreated Then Exit Sub
+        BlankImage_Flg = CByte(If(chkBlankImage_Flg.Checked, 1, 0))
     End Sub
 
     Private Sub trkJpg_Quality_Flg_ValueChanged(sender As Object, e As EventArgs) Handles trkJpg_Quality_Flg.ValueChanged

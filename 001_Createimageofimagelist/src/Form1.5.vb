@@ -556,4 +556,135 @@ Partial Public Class Form1
         BikouRan_Bold = CShort(numBikouRan_Bold.Value)
     End Sub
 
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click, UseWizardToolStripMenuItem.Click
+        ' The settings before the wizard are kept in bfWizard_tempFileName, so a cancelled wizard
+        ' leaves them as they were.
+        現在の設定を保存するToolStripMenuItem_Click(UseWizardToolStripMenuItem, Nothing)
+
+        If conver_List_Items IsNot Nothing Then conver_List_Items.Clear()
+        conver_List_Items = Nothing
+
+        Me.Visible = False
+        frmWizard.ShowDialog()
+        Me.Visible = True
+
+        ' The wizard hands its list over only when it is finished on its last page.
+        If conver_List_Items Is Nothing Then
+            Try
+                If System.IO.File.Exists(bfWizard_tempFileName) Then System.IO.File.Copy(bfWizard_tempFileName, ini_FileName, True)
+            Catch ex As Exception
+            End Try
+        Else
+            ' The wizard wrote its settings into the module values; they are saved so that the
+            ' reload below shows them.
+            INI_Save_Load(True)
+        End If
+        ReLoad_Flg = True
+        Call Main_Form1_Load(Nothing, Nothing)
+        ReLoad_Flg = False
+
+        If conver_List_Items IsNot Nothing Then
+            Try
+                If conver_List_Items.Count >= 1 AndAlso Not File_List_Check_and_Start(conver_List_Items.ToArray, False, False, Me) Then Call File_Reading_Err_Msg()
+
+                If conver_List_Items IsNot Nothing Then conver_List_Items.Clear()
+                conver_List_Items = Nothing
+            Catch ex As Exception
+
+            End Try
+        End If
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Dim url As String = InputBox_Show(If(English_lang_Flg, "Enter the URL of a web page or an image.", "WebページまたはWeb画像のURLを入力してください。"),
+                                          If(English_lang_Flg, "Create from a URL", "URLを指定して作成"), "https://")
+        If Not web_image_check(url) Then Exit Sub
+        ' The address goes down the same path as a dropped URL.
+        Form1_DragDrop(Me, New DragEventArgs(New DataObject(DataFormats.StringFormat, url), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>
+    ''' The preset buttons apply the preset of the menu item with the same text.
+    ''' </summary>
+    Private Sub btnA4_Click(sender As Object, e As EventArgs) Handles btnA4.Click, btnInitialSetting.Click, Button12.Click
+        Select Case True
+            Case sender Is btnA4
+                A4ToolStripMenuItem_Click(A4ToolStripMenuItem, e)
+            Case sender Is btnInitialSetting
+                A4ToolStripMenuItem_Click(InitialSettingToolStripMenuItem, e)
+            Case sender Is Button12
+                A4ToolStripMenuItem_Click(PhotoReportFormToolStripMenuItem, e)
+        End Select
+    End Sub
+
+    Private Sub btnthumbnail_Rinkaku_color_Click(sender As Object, e As EventArgs) Handles btnthumbnail_Rinkaku_color.Click
+        Dim NewColor As Color
+        If Color_Select_Dialog(thumbnail_Rinkaku_color, NewColor) = True Then
+            thumbnail_Rinkaku_color = NewColor
+            btnthumbnail_Rinkaku_color.BackColor = thumbnail_Rinkaku_color
+            Call Pircture1_Preview()
+        End If
+    End Sub
+
+    Private Sub numthumbnail_Rinkaku_color_width_ValueChanged(sender As Object, e As EventArgs) Handles numthumbnail_Rinkaku_color_width.ValueChanged
+        If form_Open_Flg OrElse Not Me.IsHandleCreated Then Exit Sub
+        thumbnail_Rinkaku_color_width = CSng(numthumbnail_Rinkaku_color_width.Value)
+        Call Pircture1_Preview()
+    End Sub
+
+    Private Sub chkthumbnail_Grayscale_CheckedChanged(sender As Object, e As EventArgs) Handles chkthumbnail_Grayscale.CheckedChanged
+        If form_Open_Flg OrElse Not Me.IsHandleCreated Then Exit Sub
+        thumbnail_Grayscale = If(chkthumbnail_Grayscale.Checked, 1, 0)
+        Call Pircture1_Preview()
+    End Sub
+
+    Private Sub chkCreate_subdir_and_save_flg_CheckedChanged(sender As Object, e As EventArgs) Handles chkCreate_subdir_and_save_flg.CheckedChanged
+        If form_Open_Flg OrElse Not Me.IsHandleCreated Then Exit Sub
+        Create_subdir_and_save_flg = If(chkCreate_subdir_and_save_flg.Checked, 1, 0)
+    End Sub
+
+    Private Sub chkDirect_bmp_output_CheckedChanged(sender As Object, e As EventArgs) Handles chkDirect_bmp_output.CheckedChanged
+        If form_Open_Flg OrElse Not Me.IsHandleCreated Then Exit Sub
+        Direct_bmp_output = If(chkDirect_bmp_output.Checked, 1, 0)
+    End Sub
+
+    Private Sub numBlank_Space_ValueChanged(sender As Object, e As EventArgs) Handles numBlank_SpaceT.ValueChanged, numBlank_SpaceB.ValueChanged, numBlank_SpaceL.ValueChanged, numBlank_SpaceR.ValueChanged
+        If form_Open_Flg OrElse Not Me.IsHandleCreated Then Exit Sub
+        Blank_SpaceT = CInt(numBlank_SpaceT.Value)
+        Blank_SpaceB = CInt(numBlank_SpaceB.Value)
+        Blank_SpaceL = CInt(numBlank_SpaceL.Value)
+        Blank_SpaceR = CInt(numBlank_SpaceR.Value)
+        Call OutputImage_Count()
+    End Sub
+
+    Private Sub optTategaki_Rotate_Flg0_CheckedChanged(sender As Object, e As EventArgs) Handles optTategaki_Rotate_Flg0.CheckedChanged, optTategaki_Rotate_Flg1.CheckedChanged
+        If form_Open_Flg OrElse Not Me.IsHandleCreated OrElse Not CType(sender, RadioButton).Checked Then Exit Sub
+        Tategaki_Rotate_Flg = If(optTategaki_Rotate_Flg1.Checked, 1, 0)
+        ' The film style can't be used for the vertical direction, as in the format handler.
+        rdowaku_info_str_Flg3.Enabled = Not (Output_Image_Format = 5 Or Tategaki_Rotate_Flg = 1)
+    End Sub
+
+    ''' <summary>
+    ''' Each part of the status bar opens the tab that holds its setting.
+    ''' </summary>
+    Private Sub ToolStripStatusLabel1_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel1.Click, ToolStripStatusLabel2.Click, ToolStripStatusLabel3.Click, ToolStripStatusLabel4.Click, ToolStripStatusLabel5.Click
+        Select Case True
+            Case sender Is ToolStripStatusLabel1, sender Is ToolStripStatusLabel4
+                TabControl1.SelectedTab = TabPage1
+                TabControl2.SelectedTab = TabPage6
+            Case sender Is ToolStripStatusLabel2
+                TabControl1.SelectedTab = TabPage2
+                TabControl3.SelectedTab = TabPage10
+            Case sender Is ToolStripStatusLabel3
+                TabControl1.SelectedTab = TabPage2
+                TabControl3.SelectedTab = TabPage3
+            Case sender Is ToolStripStatusLabel5
+                TabControl1.SelectedTab = TabPage4
+        End Select
+    End Sub
+
+    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        ' KeyPreview is set, so Escape reaches the form even while a child control has focus.
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
 End Class

@@ -309,10 +309,11 @@ File_List_Check_and_Start_err:
                 Exit Sub
             End If
 
-            ' Skips anything under the parent of the system folder or the parent of the roaming
-            ' application data folder. The match is a case-sensitive substring test.
-            If FolderName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) >= 0 Then Exit Sub
-            If FolderName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)).ToString) >= 0 Then Exit Sub
+            ' Skips anything under the parent of the system folder (where there is one) or the
+            ' application data folder (AppData on Windows, ~/.local here). The match is a
+            ' case-sensitive substring test.
+            If System.Environment.GetFolderPath(Environment.SpecialFolder.System) <> "" AndAlso FolderName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) >= 0 Then Exit Sub
+            If FolderName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).ToString) >= 0 Then Exit Sub
 
             If FolderName.IndexOf("System Volume Information") >= 0 Then Exit Sub
             If FolderName.IndexOf("$RECYCLE.BIN") >= 0 Then Exit Sub
@@ -417,8 +418,8 @@ File_List_Check_and_Start_err:
                 ElseIf new_str.EndsWith(":\") Then
                     ' A drive root such as "D:\" reduces to "D".
                     new_str = new_str.Substring(0, 1)
-                ElseIf new_str.LastIndexOf("\") >= 0 Then
-                    new_str = new_str.Substring(new_str.LastIndexOf("\") + 1)
+                ElseIf new_str.LastIndexOf(Path.DirectorySeparatorChar) >= 0 Then
+                    new_str = new_str.Substring(new_str.LastIndexOf(Path.DirectorySeparatorChar) + 1)
                 End If
 
                 If new_str.IndexOf("\") >= 0 Then
@@ -448,8 +449,8 @@ File_List_Check_and_Start_err:
 
                 If new_str.EndsWith(":\") Then
                     new_str = new_str.Substring(0, 1)
-                ElseIf new_str.LastIndexOf("\") >= 0 Then
-                    new_str = new_str.Substring(new_str.LastIndexOf("\") + 1)
+                ElseIf new_str.LastIndexOf(Path.DirectorySeparatorChar) >= 0 Then
+                    new_str = new_str.Substring(new_str.LastIndexOf(Path.DirectorySeparatorChar) + 1)
                 End If
 
                 If new_str.IndexOf("\") >= 0 Then
@@ -584,8 +585,8 @@ File_List_Check_and_Start_err:
     End Sub
 
     Private Sub FileAry_Set(File_DirName As String)
-        If File_DirName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) < 0 _
-AndAlso File_DirName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)).ToString) < 0 _
+        If (System.Environment.GetFolderPath(Environment.SpecialFolder.System) = "" OrElse File_DirName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.System)).ToString) < 0) _
+AndAlso File_DirName.IndexOf(Directory.GetParent(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).ToString) < 0 _
 AndAlso File_DirName.IndexOf("System Volume Information") < 0 _
 AndAlso File_DirName.IndexOf("$RECYCLE.BIN") < 0 Then
 

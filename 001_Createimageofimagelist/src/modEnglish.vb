@@ -86,14 +86,12 @@ Module modEnglish
         Next
     End Sub
 
-    Private Sub ToolStrip_Item_Text_Set(ctrls As Control.ControlCollection, Name As String, Text As String)
-        For Each c As Control In ctrls
-            If TypeOf c Is ToolStrip Then
-                Dim Items = DirectCast(c, ToolStrip).Items.Find(Name, True)
-                If Items.Length > 0 Then Items(0).Text = Text
-            End If
-            ToolStrip_Item_Text_Set(c.Controls, Name, Text)
-        Next
+    'メニューとステータスバーの項目 ( フォームのメンバーを名前で探す )
+    Private Sub ToolStrip_Item_Text_Set(frm As Form, Name As String, Text As String)
+        Dim pi = frm.GetType.GetProperty(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        If pi Is Nothing Then Exit Sub
+        Dim Item = TryCast(pi.GetValue(frm), ToolStripItem)
+        If Item IsNot Nothing Then Item.Text = Text
     End Sub
 
     'フォームの表示を英語にする（コントロール名で探す）
@@ -129,8 +127,7 @@ Module modEnglish
                 If Found.Length > 0 Then
                     Found(0).Text = Text
                 Else
-                    'メニューとステータスバーの項目
-                    ToolStrip_Item_Text_Set(frm.Controls, Name, Text)
+                    ToolStrip_Item_Text_Set(frm, Name, Text)
                 End If
             End If
         Next

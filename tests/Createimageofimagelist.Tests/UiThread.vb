@@ -25,6 +25,8 @@ Friend Module UiThread
     ''' an Action(Of Form) handles a form shown modally (and must close it).
     ''' </summary>
     Private Answers As New Queue(Of Object)
+    ''' <summary>Forms whose action is still running.</summary>
+    Private ReadOnly Busy As New HashSet(Of Form)
 
     Public Sub Run(body As Action, ParamArray answersInOrder As Object())
         If Worker Is Nothing Then
@@ -62,7 +64,7 @@ Friend Module UiThread
 
     Private Sub Answer_Tick(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.OfType(Of Form).ToArray
-            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If Not f.Visible OrElse Not f.Modal OrElse Busy.Contains(f) Then Continue For
             If f.GetType.Name = "MessageBoxForm" Then
                 Shown.Add(Message_Text(f))
                 Dim result As DialogResult = DialogResult.OK
@@ -70,7 +72,14 @@ Friend Module UiThread
                 f.DialogResult = result
                 f.Close()
             ElseIf Answers.Count > 0 AndAlso TypeOf Answers.Peek Is Action(Of Form) Then
-                CType(Answers.Dequeue, Action(Of Form))(f)
+                ' Run from the form's own message loop, so that a dialog the action opens is
+                ' answered by a later tick.
+                Dim act = CType(Answers.Dequeue, Action(Of Form))
+                Busy.Add(f)
+                f.BeginInvoke(Sub()
+                                  act(f)
+                                  Busy.Remove(f)
+                              End Sub)
             Else
                 f.DialogResult = DialogResult.Cancel
                 f.Close()

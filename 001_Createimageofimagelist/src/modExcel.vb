@@ -199,18 +199,9 @@ Module modExcel
             attr.Attributes = attr.Attributes Or IO.FileAttributes.Hidden
             Application.DoEvents()
             Dim typ As Type = Nothing
-            ' Tries "Excel.Application" first (i below 10), then "Excel.Application.10" up to
-            ' ".200". i is a Byte, so the limit stays below 255.
-            Dim i As Byte = 9
-            Do
-                typ = Type.GetTypeFromProgID("Excel.Application" & If(i < 10, "", "." & i))
-                If typ IsNot Nothing OrElse i >= 200 Then
-                    Exit Do
-                End If
-                i += CByte(1)
-            Loop
-            If typ IsNot Nothing OrElse i < 200 Then
-                MyExcelBooks = Activator.CreateInstance(typ)
+            ' CreateObject reaches Excel's COM class, or the Excel stand-in where there is no COM.
+            MyExcelBooks = CreateObject("Excel.Application")
+            If MyExcelBooks IsNot Nothing Then
                 Dim MyWorksheet = Nothing
                 ' MyExcelBooks holds the Excel application created above and myExcelApp the opened
                 ' workbook, so myExcelApp.Parent is the application wherever Hwnd,
@@ -972,20 +963,7 @@ Module modExcel
             Dim ExVer As Int16 = 0
             Try
 
-                Dim typ As Type = Nothing
-                Dim i As Byte = 9
-                Do
-                    typ = Type.GetTypeFromProgID("Excel.Application" & If(i < 10, "", "." & i))
-                    If typ IsNot Nothing OrElse i >= 200 Then
-                        Exit Do
-                    End If
-                    i += CByte(1)
-                Loop
-                If typ Is Nothing AndAlso i >= 200 Then
-                    Return False
-                End If
-
-                Dim oXls = Activator.CreateInstance(typ)
+                Dim oXls = CreateObject("Excel.Application")
                 If oXls IsNot Nothing Then
                     ExVer = oXls.Version
                 Else

@@ -15,4 +15,26 @@ Public Class OutputTests
                          Forms.Form1.Close()
                      End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Excel_format_writes_a_workbook_holding_the_pictures()
+        Dim out As String = ""
+        UiThread.Run(Sub()
+                         Forms.Form1.Show()
+                         out = ResetSettings()
+                         Output_Image_Format = 5
+                         Assert.True(File_List_Check_and_Start(MakeImages(NewFolder("in"), 3), False, False, Forms.Form1))
+                         Assert.True(Forms.Form1.Visible)
+                         Assert.True(Forms.Form1.Enabled)
+                         Forms.Form1.Close()
+                     End Sub)
+        Dim book As String = Path.Combine(out, "list_img.xlsx")
+        Using wb As New ClosedXML.Excel.XLWorkbook(book)
+            Dim ws = wb.Worksheet(1)
+            Assert.Equal(3, ws.Pictures.Count)
+            Dim lefts = ws.Pictures.Select(Function(p) p.Left).OrderBy(Function(x) x).ToArray
+            Assert.True(lefts(0) < lefts(1) AndAlso lefts(1) < lefts(2))
+            Assert.True(ws.Column(1).Width > 20)
+        End Using
+    End Sub
 End Class

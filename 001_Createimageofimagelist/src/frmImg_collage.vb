@@ -153,4 +153,7 @@ Public Class frmImg_collage
         Return Made_Count
     End Function
 
+    Private Sub frmImg_collage_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Me.Dispose()
+    End Sub
 End Class

@@ -560,9 +560,10 @@ Jump4:
     ''' sets conver_List_Items to Nothing, while Next on page 5 fills it with the list in its
     ''' displayed order.
     ''' </summary>
-    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click, btnBack.Click
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click, btnBack.Click, btnCancel.Click
         Dim msg As String
-        If Me.TabControl1.SelectedTab.Equals(Me.tabNo1) Then
+        ' Cancel takes the path of Back on page 1 from any page.
+        If Me.TabControl1.SelectedTab.Equals(Me.tabNo1) OrElse sender.Equals(Me.btnCancel) Then
 
             If sender.Equals(Me.btnNext) Then
                 Me.TabControl1.SelectedTab = Me.tabNo2
@@ -616,6 +617,7 @@ OK_msg:
                 conver_List_Items = New List(Of String)
 
                 conver_List_Items.AddRange(Me.ListBox1.Items.OfType(Of String).ToArray)
+                Call Wizard_List_Save()
 
                 Me.Close()
             Else

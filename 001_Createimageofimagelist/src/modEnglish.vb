@@ -95,7 +95,8 @@ Module modEnglish
     End Sub
 
     'フォームの表示を英語にする（コントロール名で探す）
-    ' 各行は「名前=英語」、名前が「Me」はフォームのタイトル、「名前.ToolTip」はツールチップ。\n は改行。
+    ' 各行は「名前=英語」、名前が「Me」はフォームのタイトル ( {ProductName} {Version} は置き換える )、
+    ' 「名前.ToolTip」はツールチップ。\n は改行。
     Public Sub Text_English_Change(frm As Form)
         Dim Table As String = ""
         Select Case frm.Name
@@ -118,7 +119,7 @@ Module modEnglish
             Dim Text As String = Line.Substring(p + 1).Replace("\n", vbCrLf_str)
 
             If Name = "Me" Then
-                frm.Text = Text
+                frm.Text = Text.Replace("{ProductName}", Application.ProductName).Replace("{Version}", My.Application.Info.Version.ToString)
             ElseIf Name.EndsWith(".ToolTip") Then
                 Dim Found = frm.Controls.Find(Name.Substring(0, Name.Length - 8), True)
                 If tip IsNot Nothing AndAlso Found.Length > 0 Then tip.SetToolTip(Found(0), Text)
@@ -372,7 +373,7 @@ Button8.ToolTip=Lists the image files up first, then makes the thumbnail list.
 "
 
     Private Const frmWizard_English_Text As String = "
-Me=Create image of image list / Image list wizard
+Me={ProductName} {Version} / Image list wizard
 tabNo1=Files
 Label7=◆Choose the image files for the list.
 Button1=Choose files
@@ -493,7 +494,7 @@ ExitToolStripMenuItem=Close the preview
 "
 
     Private Const frmProgress_English_Text As String = "
-Me=Progress
+Me={ProductName} Progress
 Button1=Stop
 "
 
@@ -502,7 +503,7 @@ Button2=Cancel
 "
 
     Private Const frmImg_collage_English_Text As String = "
-Me=Simple collage
+Me={ProductName} Simple collage
 Label1=◇Folders holding the images for the collage
 Button1=Add a folder
 Button2=Delete selected

@@ -261,9 +261,9 @@ Module modOutputImage
                 ElseIf Tategaki_Rotate_Flg = 1 Then
                     ' In the turned space the width axis runs along the output height, so the
                     ' title and the top and bottom margins come off it.
-                    thumbnail_Total_Width = (Output_height + i_thumbnail - Title_Height - Blank_SpaceT - Blank_SpaceB) \ thumbnail_Base_Width * thumbnail_Base_Width
+                    thumbnail_Total_Width = ((Output_height + i_thumbnail - Title_Height - Blank_SpaceT - Blank_SpaceB) \ thumbnail_Base_Width) * thumbnail_Base_Width
                 Else
-                    thumbnail_Total_Width = (Output_width + i_thumbnail - Blank_SpaceL - Blank_SpaceR) \ thumbnail_Base_Width * thumbnail_Base_Width
+                    thumbnail_Total_Width = ((Output_width + i_thumbnail - Blank_SpaceL - Blank_SpaceR) \ thumbnail_Base_Width) * thumbnail_Base_Width
                     ' Film frame mode pads the last row with Span_nullImage_Str so every row is
                     ' full. Example: 7 files in 3 columns gives 3 rows, and slots 7 and 8 get the
                     ' marker. This happens only on this full-width branch.

@@ -27,6 +27,7 @@ Friend Module UiThread
     Private Answers As New Queue(Of Object)
     ''' <summary>Forms whose action is still running.</summary>
     Private ReadOnly Busy As New HashSet(Of Form)
+    Private ActionFailure As Exception
 
     Public Sub Run(body As Action, ParamArray answersInOrder As Object())
         If Worker Is Nothing Then
@@ -44,6 +45,7 @@ Friend Module UiThread
             Work.Add(Sub()
                          Shown.Clear()
                          Answers = New Queue(Of Object)(answersInOrder)
+                         ActionFailure = Nothing
                          Using t As New System.Windows.Forms.Timer With {.Interval = 50}
                              AddHandler t.Tick, AddressOf Answer_Tick
                              t.Start()
@@ -54,10 +56,11 @@ Friend Module UiThread
                                  failure = ex
                              End Try
                              t.Stop()
+                             If ActionFailure IsNot Nothing Then failure = ActionFailure
                          End Using
                          done.Set()
                      End Sub)
-            If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the program's thread did not come back")
+            If Not done.Wait(TimeSpan.FromSeconds(Val(If(Environment.GetEnvironmentVariable("UI_TIMEOUT_SECONDS"), "180")))) Then Throw New TimeoutException("the program's thread did not come back")
         End Using
         If failure IsNot Nothing Then Throw New Exception("on the program's thread", failure)
     End Sub
@@ -77,7 +80,13 @@ Friend Module UiThread
                 Dim act = CType(Answers.Dequeue, Action(Of Form))
                 Busy.Add(f)
                 f.BeginInvoke(Sub()
-                                  act(f)
+                                  Try
+                                      act(f)
+                                  Catch ex As Exception
+                                      ' A failed check closes the dialog, so the run comes back.
+                                      If ActionFailure Is Nothing Then ActionFailure = ex
+                                      f.Close()
+                                  End Try
                                   Busy.Remove(f)
                               End Sub)
             Else

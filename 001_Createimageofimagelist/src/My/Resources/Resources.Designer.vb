@@ -7,7 +7,8 @@ Namespace My.Resources
 
     '''<summary>
     '''  ローカライズされた文字列などを検索するための、厳密に型指定されたリソース クラスです。
-    '''  プロパティを読むたびに新しいオブジェクトが返るので、呼び出し側で Dispose できます。
+    '''  ResourceManager は読み込んだオブジェクトを使い回すので、プロパティはその複製を返します。
+    '''  呼び出し側で Dispose できます。
     '''</summary>
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
@@ -42,63 +43,63 @@ Namespace My.Resources
         Friend ReadOnly Property _2012_08_24_tsu_122() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("_2012_08_24_tsu_122", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return CType(CType(obj,System.Drawing.Icon).Clone,System.Drawing.Icon)
             End Get
         End Property
 
         Friend ReadOnly Property _2012_08_24_tsu_12() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("_2012_08_24_tsu_12", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property _02() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("_02", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property 下地データ() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("下地データ", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property 下地データ_透過_() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("下地データ_透過_", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property 読み込めなかったファイル標識() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("読み込めなかったファイル標識", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property pos_border() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("pos_border", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property pos_border_trans() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("pos_border_trans", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return New System.Drawing.Bitmap(CType(obj,System.Drawing.Bitmap))
             End Get
         End Property
 
         Friend ReadOnly Property Microsoft_Excel_Worksheet() As Byte()
             Get
                 Dim obj As Object = ResourceManager.GetObject("Microsoft_Excel_Worksheet", resourceCulture)
-                Return CType(obj,Byte())
+                Return CType(CType(obj,Byte()).Clone,Byte())
             End Get
         End Property
     End Module

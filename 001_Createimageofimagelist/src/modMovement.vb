@@ -18,7 +18,9 @@ Module modMovement
     Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLong" (ByVal hWnd As System.IntPtr, ByVal nIndex As Integer) As Integer
     Public Const WS_EX_RTLREADING = &H2000
 
-    Public Declare Auto Function GetShortPathName Lib "kernel32.dll" (ByVal lpszLongPath As String, ByVal lpszShortPath As System.Text.StringBuilder, ByVal cchBuffer As Integer) As Integer
+    ' The path is marshalled in only: VB's copy back of a Declare's String is cut short by Mono
+    ' for a path that is not ASCII.
+    Public Declare Auto Function GetShortPathName Lib "kernel32.dll" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPTStr)> ByVal lpszLongPath As String, ByVal lpszShortPath As System.Text.StringBuilder, ByVal cchBuffer As Integer) As Integer
 
     Public Const Label13_default_text As String = "※画像ファイル・フォルダ・URLを、この画面にＤ＆Ｄしても、処理開始できます。"
 

@@ -2,7 +2,7 @@ Public Class PathTests
     <Fact>
     Public Sub Dropped_folder_under_home_is_searched_with_its_subfolders()
         Dim home As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
-        Dim folder As String = Path.Combine(home, "Pictures", "trip" & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim folder As String = Path.Combine(home, "Pictures", "旅行trip" & Guid.NewGuid.ToString("N").Substring(0, 6))
         MakeImages(folder, 2)
         MakeImages(Path.Combine(folder, "day2"), 2)
         UiThread.Run(Sub()

@@ -194,49 +194,35 @@ Partial Public Class frmWizard
         End If
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click, btnOutput_Background_Color.Click, Button10.Click, Button3.Click, btnTitle_Draw_Color.Click
         Dim NewColor As Color
-        If Color_Select_Dialog(thumbnail_border_color, NewColor) Then
-            thumbnail_border_color = NewColor
-            Me.Label15.BackColor = thumbnail_border_color
-            Call Preview_Clear()
-        End If
-    End Sub
-
-    Private Sub btnOutput_Background_Color_Click(sender As Object, e As EventArgs) Handles btnOutput_Background_Color.Click
-        Dim NewColor As Color
-        If Color_Select_Dialog(Output_Background_Color, NewColor) Then
-            Output_Background_Color = NewColor
-            Me.btnOutput_Background_Color.BackColor = Output_Background_Color
-            Me.Label23.BackColor = Output_Background_Color
-            Call Preview_Clear()
-        End If
-    End Sub
-
-    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
-        Dim NewColor As Color
-        If Color_Select_Dialog(thumbnail_Info_color, NewColor) Then
-            thumbnail_Info_color = NewColor
-            Me.Label24.ForeColor = thumbnail_Info_color
-            Call Preview_Clear()
-        End If
-    End Sub
-
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim NewColor As Color
-        If Color_Select_Dialog(thumbnail_Rinkaku_color, NewColor) Then
-            thumbnail_Rinkaku_color = NewColor
-            Call Preview_Clear()
-        End If
-    End Sub
-
-    Private Sub btnTitle_Draw_Color_Click(sender As Object, e As EventArgs) Handles btnTitle_Draw_Color.Click
-        Dim NewColor As Color
-        If Color_Select_Dialog(Title_Draw_Color, NewColor) Then
-            Title_Draw_Color = NewColor
-            Me.btnTitle_Draw_Color.BackColor = Title_Draw_Color
-            Call Preview_Clear()
-        End If
+        Dim Current As Color
+        Select Case True
+            Case sender Is Me.Button5 : Current = thumbnail_border_color
+            Case sender Is Me.btnOutput_Background_Color : Current = Output_Background_Color
+            Case sender Is Me.Button10 : Current = thumbnail_Info_color
+            Case sender Is Me.Button3 : Current = thumbnail_Rinkaku_color
+            Case Else : Current = Title_Draw_Color
+        End Select
+        If Not Color_Select_Dialog(Current, NewColor) Then Exit Sub
+        Select Case True
+            Case sender Is Me.Button5
+                thumbnail_border_color = NewColor
+                Me.Label15.BackColor = NewColor
+            Case sender Is Me.btnOutput_Background_Color
+                Output_Background_Color = NewColor
+                Me.btnOutput_Background_Color.BackColor = NewColor
+                Me.Label23.BackColor = NewColor
+            Case sender Is Me.Button10
+                thumbnail_Info_color = NewColor
+                Me.Label24.ForeColor = NewColor
+            Case sender Is Me.Button3
+                thumbnail_Rinkaku_color = NewColor
+            Case Else
+                Title_Draw_Color = NewColor
+                Me.btnTitle_Draw_Color.BackColor = NewColor
+        End Select
+        Call Preview_Clear()
     End Sub
 
     ''' <summary>

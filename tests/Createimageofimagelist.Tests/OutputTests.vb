@@ -37,4 +37,26 @@ Public Class OutputTests
             Assert.True(ws.Column(1).Width > 20)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Each_image_format_and_a_zip_input_write_their_files()
+        UiThread.Run(Sub()
+                         Forms.Form1.Show()
+                         Dim files = MakeImages(NewFolder("in"), 2, ".jpg")
+                         For Each f In {0, 2, 4, 6}
+                             Dim out As String = ResetSettings()
+                             Output_Image_Format = CByte(f)
+                             Direct_bmp_output = 1
+                             Assert.True(File_List_Check_and_Start(files, False, False, Forms.Form1), "format " & f)
+                             Dim ext As String = {".bmp", "", ".gif", "", ".pdf", "", ".webp"}(f)
+                             Assert.True(Outputs(out, "list_img*" & ext).Length = 1, "format " & f & ": " & String.Join(",", Outputs(out)) & String.Join("|", UiThread.Shown))
+                         Next
+                         Dim zipOut As String = ResetSettings()
+                         Dim zipFile As String = Path.Combine(NewFolder("zip"), "photos.zip")
+                         IO.Compression.ZipFile.CreateFromDirectory(Path.GetDirectoryName(files(0)), zipFile)
+                         Assert.True(File_List_Check_and_Start({zipFile}, False, False, Forms.Form1))
+                         Assert.Single(Outputs(zipOut, "list_img*.jpg"))
+                         Forms.Form1.Close()
+                     End Sub)
+    End Sub
 End Class

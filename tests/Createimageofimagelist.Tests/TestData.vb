@@ -23,9 +23,14 @@ Friend Module TestData
         Return files.ToArray
     End Function
 
-    ''' <summary>Defaults, quiet (no start and end boxes), output into a fresh folder.</summary>
+    ''' <summary>
+    ''' Defaults, quiet (no start and end boxes), output into a fresh folder; the lists that
+    ''' closing Form1 releases at the program's end are made anew, as at a start.
+    ''' </summary>
     Public Function ResetSettings() As String
         iniData_Syokika()
+        Convert_Image_FilePath_List = New List(Of String)
+        copy_fileObject = New List(Of IO.Compression.ZipArchiveEntry)
         Msgbox_Show_Flg = 0
         Output_Path = NewFolder("out")
         Return Output_Path

@@ -599,6 +599,7 @@ L1:
 
             End If
 
+            Me.Enabled = True
             Me.Close()
 
         End If

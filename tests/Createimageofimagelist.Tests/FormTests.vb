@@ -73,4 +73,25 @@ Public Class FormTests
                          Assert.Equal({a, b}, File.ReadAllText(txt_FileName3).Split({"***"}, StringSplitOptions.RemoveEmptyEntries))
                      End Sub)
     End Sub
+
+    <Fact>
+    Public Sub List_editor_start_closes_it_and_makes_the_list_image()
+        Dim files = MakeImages(NewFolder("in"), 3)
+        Dim out As String = ""
+        UiThread.Run(Sub()
+                         Forms.Form1.Show()
+                         out = ResetSettings()
+                         File.WriteAllText(txt_FileName2, String.Join("***", files) & "***")
+                         Forms.Form1.Button8.PerformClick()
+                         Assert.Single(Outputs(out, "list_img*.jpg"))
+                         Assert.True(Forms.Form1.Enabled)
+                         Forms.Form1.Close()
+                     End Sub,
+                     New Action(Of Form)(Sub(f)
+                                             Dim d = CType(f, frmListUpDlg)
+                                             Assert.Equal(3, d.ListBox1.Items.Count)
+                                             d.Button3.PerformClick()
+                                             Assert.True(d.IsDisposed OrElse Not d.Visible, "the list editor stays open")
+                                         End Sub))
+    End Sub
 End Class

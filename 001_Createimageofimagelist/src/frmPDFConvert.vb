@@ -109,7 +109,9 @@ Public Class frmPDFConvert
 
 Close_Control_Exit:
 
-        Me.Close()
+        ' Closed from the message loop once the dialog runs: FormClosed disposes the form, and a
+        ' form disposed inside its Load makes ShowDialog throw.
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick

@@ -66,8 +66,9 @@ Friend Module UiThread
     End Sub
 
     Private Sub Answer_Tick(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.OfType(Of Form).ToArray
-            If Not f.Visible OrElse Not f.Modal OrElse Busy.Contains(f) Then Continue For
+        For Each f As Form In Application.OpenForms.OfType(Of Form).Reverse.ToArray
+            ' frmPDFConvert is a progress window: it converts and closes by itself.
+            If Not f.Visible OrElse Not f.Modal OrElse Busy.Contains(f) OrElse TypeOf f Is frmPDFConvert Then Continue For
             If f.GetType.Name = "MessageBoxForm" Then
                 Shown.Add(Message_Text(f))
                 Dim result As DialogResult = DialogResult.OK
@@ -96,6 +97,23 @@ Friend Module UiThread
             Exit For
         Next
     End Sub
+
+    ''' <summary>
+    ''' Answers a file or folder dialog as a user would: the name typed into its file name box (a
+    ''' folder dialog has none and takes the folder it opened at), then its Open, Save or OK button.
+    ''' </summary>
+    Public Function Choose_In_Dialog(Optional name As String = "") As Action(Of Form)
+        Return Sub(f)
+                   For Each box In All_Controls(f).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                       box.Text = name
+                   Next
+                   All_Controls(f).OfType(Of Button).First(Function(b) {"Open", "Save", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+               End Sub
+    End Function
+
+    Private Function All_Controls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.OfType(Of Control).SelectMany(Function(x) {x}.Concat(All_Controls(x)))
+    End Function
 
     ''' <summary>Mono's message box keeps its text in a private field.</summary>
     Private Function Message_Text(f As Form) As String

@@ -82,8 +82,9 @@ Public Class Workbook
             For Each p In sh.Shapes.Items
                 Using ms As New MemoryStream(p.Bytes)
                     Dim pic = ws.AddPicture(ms)
-                    pic.MoveTo(Pixels(p.Left), Pixels(p.Top))
-                    pic.WithSize(Math.Max(1, Pixels(p.Width)), Math.Max(1, Pixels(p.Height)))
+                    ' Anchored at the cells that hold its corners, with the offsets inside them.
+                    Dim a = sh.Cell_At(p.Left, p.Top), b = sh.Cell_At(p.Left + Math.Max(0.75, p.Width), p.Top + Math.Max(0.75, p.Height))
+                    pic.MoveTo(ws.Cell(a.Item1, a.Item2), Pixels(a.Item3), Pixels(a.Item4), ws.Cell(b.Item1, b.Item2), Pixels(b.Item3), Pixels(b.Item4))
                     pic.Placement = If(CInt(p.Placement) = 1, Drawings.XLPicturePlacement.MoveAndSize, Drawings.XLPicturePlacement.FreeFloating)
                 End Using
             Next
@@ -184,6 +185,20 @@ Public Class Worksheet
     Friend Function Column_Points(c As Integer) As Double
         Dim w As Double = If(ColumnWidths.ContainsKey(c), ColumnWidths(c), 8.43)
         Return Math.Truncate(If(w < 1, w * 12, w * 7 + 5)) * 0.75
+    End Function
+
+    ''' <summary>The row and column of the cell that holds a point, and the point's offset in it.</summary>
+    Friend Function Cell_At(left As Double, top As Double) As Tuple(Of Integer, Integer, Double, Double)
+        Dim r As Integer = 1, c As Integer = 1
+        While left >= Column_Points(c)
+            left -= Column_Points(c)
+            c += 1
+        End While
+        While top >= Row_Points(r)
+            top -= Row_Points(r)
+            r += 1
+        End While
+        Return Tuple.Create(r, c, left, top)
     End Function
 End Class
 

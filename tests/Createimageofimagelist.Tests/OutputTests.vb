@@ -17,26 +17,45 @@ Public Class OutputTests
     End Sub
 
     <Fact>
-    Public Sub Excel_format_writes_a_workbook_holding_the_pictures()
-        Dim out As String = ""
+    Public Sub Excel_format_writes_a_workbook_holding_the_pictures_each_in_its_cell()
+        Dim across As String = "", down As String = ""
         UiThread.Run(Sub()
                          Forms.Form1.Show()
-                         out = ResetSettings()
+                         across = ResetSettings()
                          Output_Image_Format = 5
+                         Assert.True(File_List_Check_and_Start(MakeImages(NewFolder("in"), 3), False, False, Forms.Form1))
+                         down = ResetSettings()
+                         Forms.Form1.PhotoReportFormToolStripMenuItem.PerformClick()
                          Assert.True(File_List_Check_and_Start(MakeImages(NewFolder("in"), 3), False, False, Forms.Form1))
                          Assert.True(Forms.Form1.Visible)
                          Assert.True(Forms.Form1.Enabled)
                          Forms.Form1.Close()
                      End Sub)
-        Dim book As String = Path.Combine(out, "list_img.xlsx")
-        Using wb As New ClosedXML.Excel.XLWorkbook(book)
+        Using wb As New ClosedXML.Excel.XLWorkbook(Path.Combine(across, "list_img.xlsx"))
             Dim ws = wb.Worksheet(1)
             Assert.Equal(3, ws.Pictures.Count)
-            Dim lefts = ws.Pictures.Select(Function(p) p.Left).OrderBy(Function(x) x).ToArray
-            Assert.True(lefts(0) < lefts(1) AndAlso lefts(1) < lefts(2))
             Assert.True(ws.Column(1).Width > 20)
         End Using
+        ' Anchors as (from, to) positions in the saved drawing: cell number * 10^10 + offset.
+        Dim cols = Anchors(Path.Combine(across, "list_img.xlsx"), "col")
+        Assert.Equal({0L, 1L, 2L}, cols.Select(Function(a) a.Item1 \ 10000000000L))
+        Assert.All(cols, Sub(a) Assert.True(a.Item2 > a.Item1))
+        Dim rows = Anchors(Path.Combine(down, "list_img.xlsx"), "row")
+        Assert.Equal(3, rows.Select(Function(a) a.Item1 \ 10000000000L).Distinct.Count)
+        Assert.All(rows, Sub(a) Assert.True(a.Item2 > a.Item1))
+        For i As Integer = 1 To 2
+            Assert.True(rows(i).Item1 >= rows(i - 1).Item2)
+        Next
     End Sub
+
+    Private Function Anchors(book As String, axis As String) As List(Of Tuple(Of Long, Long))
+        Dim xdr As XNamespace = "http://schemas.openxmlformats.org/drawingml/2006/spreadsheetDrawing"
+        Using zip = IO.Compression.ZipFile.OpenRead(book)
+            Dim drawing = XDocument.Load(zip.GetEntry("xl/drawings/drawing1.xml").Open())
+            Dim at = Function(e As XElement) CLng(e.Element(xdr + axis)) * 10000000000L + CLng(e.Element(xdr + (axis & "Off")))
+            Return drawing.Descendants(xdr + "twoCellAnchor").Select(Function(a) Tuple.Create(at(a.Element(xdr + "from")), at(a.Element(xdr + "to")))).ToList
+        End Using
+    End Function
 
     <Fact>
     Public Sub Each_image_format_and_a_zip_input_write_their_files()

@@ -29,8 +29,8 @@ Public Class Form1Tests
     <Fact>
     Public Sub Value_and_check_handlers_change_the_settings_and_the_count()
         UiThread.Run(Sub()
-                         Forms.Form1.Show()
                          ResetSettings()
+                         Forms.Form1.Show()
                          With Forms.Form1
                              .numBlank_SpaceL.Value = 400
                              Assert.Equal(400, Blank_SpaceL)
@@ -112,5 +112,30 @@ Public Class Form1Tests
         Finally
             listener.Stop()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub File_menu_saves_the_settings_and_loads_them_back_but_refuses_another_ini()
+        Dim saved As String = Path.Combine(NewFolder("ini"), "report.ini")
+        Dim other As String = Path.Combine(NewFolder("ini"), "other.ini")
+        File.WriteAllText(other, "[ID]" & vbCrLf & "Soft_Name=another program" & vbCrLf)
+        UiThread.Run(Sub()
+                         Forms.Form1.Show()
+                         ResetSettings()
+                         With Forms.Form1
+                             .numOutput_width.Value = 800
+                             .SaveSettingsToolStripMenuItem.PerformClick()
+                             .numOutput_width.Value = 1000
+                             .LoadSettingsToolStripMenuItem.PerformClick()
+                             Assert.Equal(800, Output_width)
+                             Assert.Equal(800D, .numOutput_width.Value)
+                             .numOutput_width.Value = 1000
+                             .LoadSettingsToolStripMenuItem.PerformClick()
+                             Assert.Equal(1000, Output_width)
+                             Assert.Equal(3, UiThread.Shown.Count)
+                             Assert.Contains(If(English_lang_Flg, "Wrong ini File", "対応ファイルではありません"), UiThread.Shown(2))
+                             .Close()
+                         End With
+                     End Sub, Choose_In_Dialog(saved), Choose_In_Dialog(saved), Choose_In_Dialog(other))
     End Sub
 End Class

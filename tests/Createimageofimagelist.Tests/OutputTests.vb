@@ -78,4 +78,30 @@ Public Class OutputTests
                          Forms.Form1.Close()
                      End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Stop_button_of_the_progress_window_ends_the_run_early_and_reports_it()
+        Dim files = MakeImages(NewFolder("in"), 40)
+        UiThread.Run(Sub()
+                         Forms.Form1.Show()
+                         Dim out As String = ResetSettings()
+                         Msgbox_Show_Flg = 1
+                         Output_width = 240
+                         Output_height = 400
+                         ' Presses Stop once the first page is written.
+                         Using stopper As New System.Windows.Forms.Timer With {.Interval = 10}
+                             AddHandler stopper.Tick, Sub()
+                                                          If Outputs(out).Length = 0 OrElse Not Forms.frmProgress.Button1.Enabled Then Exit Sub
+                                                          stopper.Stop()
+                                                          Forms.frmProgress.Button1.PerformClick()
+                                                      End Sub
+                             stopper.Start()
+                             File_List_Check_and_Start(files, False, False, Forms.Form1)
+                         End Using
+                         ' One thumbnail across and two down: 20 pages for a whole run.
+                         Assert.InRange(Outputs(out).Length, 1, 19)
+                         Assert.Contains(UiThread.Shown, Function(t) t.Contains(If(English_lang_Flg, Message_English_Change(181), "処理が中断されました")))
+                         Forms.Form1.Close()
+                     End Sub, DialogResult.Yes, DialogResult.Yes)
+    End Sub
 End Class

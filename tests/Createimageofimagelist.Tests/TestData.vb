@@ -24,8 +24,9 @@ Friend Module TestData
     End Function
 
     ''' <summary>
-    ''' Defaults, quiet (no start and end boxes), output into a fresh folder; the lists that
-    ''' closing Form1 releases at the program's end are made anew, as at a start.
+    ''' Defaults, quiet (no start and end boxes), output into a fresh folder, also saved for the
+    ''' next Form1 start (closing Form1 saves its settings); the lists that closing Form1 releases
+    ''' at the program's end are made anew, as at a start.
     ''' </summary>
     Public Function ResetSettings() As String
         iniData_Syokika()
@@ -33,6 +34,7 @@ Friend Module TestData
         copy_fileObject = New List(Of IO.Compression.ZipArchiveEntry)
         Msgbox_Show_Flg = 0
         Output_Path = NewFolder("out")
+        INI_Save_Load(True)
         Return Output_Path
     End Function
 

@@ -103,7 +103,8 @@ Partial Public Class Form1
 
             D_D_GetString = Nothing
         Catch ex As Exception
-
+            Folder_Files_Check_control(False)
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

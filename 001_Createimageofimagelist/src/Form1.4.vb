@@ -28,7 +28,7 @@ Partial Public Class Form1
             If Title_Draw_Flg = 1 Then
                 ' Measuring text needs a Graphics; the resource image only serves as its surface.
                 ' The height is rounded by CInt.
-                Using g1 = Graphics.FromImage(My.Resources.下地データ)
+                Using bmp = My.Resources.下地データ, g1 = Graphics.FromImage(bmp)
                     Title_Height = CInt(g1.MeasureString(Title_Draw_Text, Title_Draw_Font).Height)
                     g1.Dispose()
                 End Using

@@ -77,7 +77,7 @@ Partial Public Class Form1
                     Output_width = 2430
                     numOutput_width.Value = Output_width
                     Output_height = 3000
-                    numOutput_height.Value = 3200
+                    numOutput_height.Value = Output_height
                     thumbnail_Info_font = New Font(thumbnail_Info_font.FontFamily, 24, thumbnail_Info_font.Style)
                     Output_Background_Color = Color.White
                     btnOutput_Background_Color.BackColor = Output_Background_Color
@@ -329,8 +329,7 @@ Partial Public Class Form1
                             ' The working ini is replaced by the chosen file and then the form
                             ' reloads from it. ReLoad_Flg is raised around the call so the load
                             ' routine can tell this from startup.
-                            System.IO.File.Delete(ini_FileName)
-                            System.IO.File.Copy(ofnd.FileName, ini_FileName)
+                            System.IO.File.Copy(ofnd.FileName, ini_FileName, True)
                             ReLoad_Flg = True
                             Call Main_Form1_Load(Nothing, Nothing)
                             ReLoad_Flg = False

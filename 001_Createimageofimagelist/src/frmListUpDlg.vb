@@ -334,7 +334,7 @@ L1:
         Using f As New OpenFileDialog
 
             With f
-                .Filter = "画像ファイル|*.jpg;*.bmp;*.gif;*.png;*.tif" & If(Webp_dll_x64_flg, ";*.webp", "")
+                .Filter = "画像ファイル|*.jpg;*.jpeg;*.bmp;*.gif;*.png;*.tif" & If(Webp_dll_x64_flg, ";*.webp", "")
                 .Multiselect = True
                 If .ShowDialog() = DialogResult.OK Then
                     Try
@@ -451,7 +451,7 @@ L1:
 
                         Next
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message, "フォルダ読み込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End Try
                     ' Stored even if listing failed, so the next dialog opens at this folder.
                     Last_Input_Path = path_str
@@ -515,6 +515,7 @@ L1:
         Me.Text = "リスト保存中..."
 
         Dim old_label_Text As String = Label1.Text
+        Dim save_failed As Boolean = False
         Label1.Text = "■■■リスト出力中...■■■"
 
         Try
@@ -543,7 +544,8 @@ L1:
                 End Using
             End If
         Catch ex As Exception
-
+            save_failed = True
+            MessageBox.Show(ex.Message, "保存エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         If sender.Equals(Button9) Then
@@ -551,8 +553,10 @@ L1:
             Me.Text = Application.ProductName & " リストアップ画面"
             Label1.Text = old_label_Text
 
-            MessageBox.Show("リストの内容を保存しました。", "保存終了",
-                       MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If Not save_failed Then
+                MessageBox.Show("リストの内容を保存しました。", "保存終了",
+                           MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
 
         Else
 

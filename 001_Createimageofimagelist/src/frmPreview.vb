@@ -76,7 +76,7 @@ Public Class frmPreview
                 Else
                     Dim title_height As Integer = 0
                     If Title_Draw_Flg = 1 Then
-                        Using dummy_grp As Graphics = Graphics.FromImage(My.Resources.下地データ)
+                        Using base_Img As Image = My.Resources.下地データ, dummy_grp As Graphics = Graphics.FromImage(base_Img)
                             title_height = CInt(dummy_grp.MeasureString(Title_Draw_Text, Title_Draw_Font).Height)
                             dummy_grp.Dispose()
                         End Using
@@ -120,7 +120,9 @@ Public Class frmPreview
                             grp.FillRectangle(Brushes.LightSteelBlue, 0, 0, 314, 235)
                             grp.FillRectangle(Brushes.MediumSeaGreen, 30, 30, 70, 70)
                             grp.DrawEllipse(Pens.Salmon, -50, -60, 300, 200)
-                            grp.DrawString("あ", New Font(Me.Font.Name, 60, FontStyle.Bold), Brushes.DarkGreen, 200, 150)
+                            Using fnt As New Font(Me.Font.Name, 60, FontStyle.Bold)
+                                grp.DrawString("あ", fnt, Brushes.DarkGreen, 200, 150)
+                            End Using
                             grp.Dispose()
                             ' A clone is passed because tmp_Bmp is disposed when its Using block
                             ' ends.

@@ -18,7 +18,12 @@ Partial Public Class frmWizard
             If Me.ListBox1.SelectedIndex < 0 Then Exit Sub
 
             ' Web addresses in the list have no local file, so they get no preview.
-            If File.Exists(Me.ListBox1.SelectedItem.ToString) = False Then Exit Sub
+            If File.Exists(Me.ListBox1.SelectedItem.ToString) = False Then
+                If Me.PictureBox1.Image IsNot Nothing Then Me.PictureBox1.Image.Dispose()
+                Me.PictureBox1.Image = Nothing
+                Me.Label6.Text = ""
+                Exit Sub
+            End If
 
             Me.Label6.Text = Me.ListBox1.SelectedItem.ToString
             ' The form is disabled while decoding so the list cannot change under the load;
@@ -62,9 +67,9 @@ Partial Public Class frmWizard
 
             With d
                 If English_lang_Flg Then
-                    .Filter = "Image|*.jpg;*.bmp;*.gif;*.png;*.webp"
+                    .Filter = "Image|*.jpg;*.jpeg;*.bmp;*.gif;*.png;*.webp"
                 Else
-                    .Filter = "画像ファイル|*.jpg;*.bmp;*.gif;*.png;*.webp"
+                    .Filter = "画像ファイル|*.jpg;*.jpeg;*.bmp;*.gif;*.png;*.webp"
                 End If
                 .Multiselect = True
 
@@ -399,7 +404,7 @@ Jump4:
         Try
             tw_height = 0
             If Title_Draw_Flg = 1 Then
-                Using gra = Graphics.FromImage(My.Resources.下地データ)
+                Using bmp As Image = My.Resources.下地データ, gra As Graphics = Graphics.FromImage(bmp)
                     tw_height = CInt(gra.MeasureString(Title_Draw_Text, Title_Draw_Font).Height)
                     gra.Dispose()
                 End Using
@@ -533,7 +538,7 @@ Jump4:
         Call List_Label(True)
 
         Me.Button2.BackColor = Color.Linen
-        Me.Label5.Text = "※画像ファイル・フォルダ・URLを、この画面にＤ＆Ｄしても、処理開始できます。"
+        If Mono_Runtime_Flg = False Then Me.Label5.Text = If(English_lang_Flg = False, "※画像ファイル・フォルダ・URLを、この画面にＤ＆Ｄしても、処理開始できます。", Message_English_Change(118))
         Buff = GetWindowLong(Me.ListBox1.Handle, -20)
         Buff = Buff Or 8192 Or 4096
         SetWindowLong(Me.ListBox1.Handle, -20, CType(Buff, IntPtr))

@@ -2490,7 +2490,7 @@ Partial Class frmWizard
         '
         Me.NumPDF_Output_Version_Flg.DecimalPlaces = 1
         Me.NumPDF_Output_Version_Flg.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
-        Me.NumPDF_Output_Version_Flg.Location = New System.Drawing.Point(612, 451)
+        Me.NumPDF_Output_Version_Flg.Location = New System.Drawing.Point(332, 185)
         Me.NumPDF_Output_Version_Flg.Margin = New System.Windows.Forms.Padding(8, 10, 8, 10)
         Me.NumPDF_Output_Version_Flg.Maximum = New Decimal(New Integer() {17, 0, 0, 65536})
         Me.NumPDF_Output_Version_Flg.Minimum = New Decimal(New Integer() {13, 0, 0, 65536})
@@ -2557,7 +2557,7 @@ Partial Class frmWizard
         '
         'trkJpg_Quality_Flg
         '
-        Me.trkJpg_Quality_Flg.Location = New System.Drawing.Point(612, 302)
+        Me.trkJpg_Quality_Flg.Location = New System.Drawing.Point(332, 124)
         Me.trkJpg_Quality_Flg.Margin = New System.Windows.Forms.Padding(8, 10, 8, 10)
         Me.trkJpg_Quality_Flg.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.trkJpg_Quality_Flg.Name = "trkJpg_Quality_Flg"

@@ -102,8 +102,8 @@ Module modExcel
             If Title_Draw_Flg = 1 Then
                 ' The resource bitmap only supplies a Graphics for measuring the title height in
                 ' pixels.
-                Using gr = Graphics.FromImage(My.Resources.下地データ)
-                    Dim title_size = gr.MeasureString(Title_Draw_Text, Title_Draw_Font)
+                Using bmp = My.Resources.下地データ, gr = Graphics.FromImage(bmp)
+                    Dim title_size = gr.MeasureString(If(Title_Draw_Text = "", "Title", Title_Draw_Text), Title_Draw_Font)
                     Title_Draw_heihgt = CInt(title_size.Height)
                 End Using
 
@@ -689,7 +689,8 @@ Module modExcel
                         ' Removes the breaks added while placing pictures. One break is then added
                         ' per page-sized run of rows.
                         MyWorksheet.ResetAllPageBreaks()
-                        For i1 As Integer = columnCount * height_count To columnCount_Max Step columnCount * height_count
+                        Dim brk_ofs As Integer = If(thumbnail_Blank_Space > 0, 0, 1)
+                        For i1 As Integer = columnCount * height_count + brk_ofs To columnCount_Max Step columnCount * height_count
                             MyWorksheet.HPageBreaks.Add(MyWorksheet.Cells(i1, 1))    '改ページ
                         Next
 
@@ -791,8 +792,8 @@ Module modExcel
 
         If IO.File.Exists(excelFileName) Then
             Dim attr = New FileInfo(excelFileName)
-            ' Xor flips the Hidden bit that was set before Excel opened the file.
-            attr.Attributes = attr.Attributes Xor IO.FileAttributes.Hidden
+            ' Clears the Hidden bit that was set before Excel opened the file.
+            attr.Attributes = attr.Attributes And Not IO.FileAttributes.Hidden
             Application.DoEvents()
         End If
 
@@ -1004,8 +1005,8 @@ Module modExcel
 
         Do
             ' 26で除して商と剰余を求る
-            yu = iCol Mod 26
-            shou = iCol \ 26
+            yu = (iCol - 1) Mod 26 + 1
+            shou = (iCol - 1) \ 26
 
             ' 剰余をアルファベットに変換
             strRet = Convert.ToChar(yu + 64) & strRet

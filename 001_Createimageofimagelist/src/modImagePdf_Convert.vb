@@ -209,11 +209,8 @@ Module modImagePdf_Convert
 
             ' If the form is closed mid-scan, both lists are reset and no PDF is written.
             If (frmPDFConvert.IsDisposed = True) Then
-                Convert_Image_List.Clear()
-                Convert_Image_List = New List(Of String)
-
-                Convert_Image_FilePath_List.Clear()
-                Convert_Image_FilePath_List = New List(Of String)
+                Convert_Image_to_PDF_ret = -1
+                PDF_Files_Dispose_Sub()
 
                 Return
             End If
@@ -277,6 +274,7 @@ Module modImagePdf_Convert
                 MessageBoxIcon.Exclamation
                 )
 
+            Convert_Image_to_PDF_ret = -1
             GoTo PDF_Dispose_Point                                   'ファイルを開けない
         End Try
 
@@ -343,11 +341,16 @@ Module modImagePdf_Convert
 
             Dim photo_img As Image = Nothing
 
-            If (Convert_Image_List(i).ToString.ToLower.EndsWith(".webp") = True) Then
-                photo_img = Webp_Convert_Decode(Convert_Image_List(i).ToString, Nothing)
-            Else
-                photo_img = Image.FromFile(Convert_Image_List(i).ToString)
-            End If
+            Try
+                If (Convert_Image_List(i).ToString.ToLower.EndsWith(".webp") = True) Then
+                    photo_img = Webp_Convert_Decode(Convert_Image_List(i).ToString, Nothing)
+                Else
+                    photo_img = Image.FromFile(Convert_Image_List(i).ToString)
+                End If
+            Catch ex_load As Exception
+                ' An unreadable picture leaves photo_img empty, so the loop below uses the placeholder.
+                photo_img = Nothing
+            End Try
 
             Convert_Image_to_PDF_State_str = "Converting Image to PDF..." & vbCrLf_str &
                         (i + 1).ToString & " / " & Convert_Image_List.Count.ToString
@@ -358,9 +361,11 @@ Module modImagePdf_Convert
                 Buffer_ary = Nothing
 
                 Try
-                    ' JPEG input keeps its original bytes, so the quality setting only applies to
-                    ' pictures that are re-encoded.
-                    If (photo_img.RawFormat.Equals(Imaging.ImageFormat.Jpeg)) Then      'JPEG画像の場合
+                    ' RGB JPEG input keeps its original bytes, so the quality setting only applies
+                    ' to pictures that are re-encoded. Grey and CMYK JPEGs are re-encoded to RGB,
+                    ' as the image object declares DeviceRGB.
+                    If (photo_img.RawFormat.Equals(Imaging.ImageFormat.Jpeg)) AndAlso photo_img.PixelFormat = Imaging.PixelFormat.Format24bppRgb AndAlso
+                       (photo_img.Flags And (Imaging.ImageFlags.ColorSpaceGray Or Imaging.ImageFlags.ColorSpaceCmyk Or Imaging.ImageFlags.ColorSpaceYcck)) = 0 Then      'JPEG画像の場合
                         Dim image_converter As New ImageConverter
                         Buffer_ary = image_converter.ConvertTo(photo_img, GetType(Byte()))
                     Else                                'JPEG以外の場合、エンコード変換
@@ -398,7 +403,9 @@ Module modImagePdf_Convert
                         Jpeg_Convert_Flg = 1
 
                         Try
-                            photo_img = New Bitmap(photo_img)           'ビットマップデータで保持
+                            Dim src_img As Image = photo_img
+                            photo_img = New Bitmap(src_img)           'ビットマップデータで保持
+                            src_img.Dispose()
                         Catch ex_bmp As Exception
                             GoTo Png_Convert_Point
                         End Try
@@ -410,6 +417,8 @@ Module modImagePdf_Convert
 ' Second failure, or a failed Bitmap copy: use the placeholder resource, or draw a 261 x 202
 ' placeholder if the resource cannot be loaded.
 Png_Convert_Point:
+                        If (photo_img IsNot Nothing) Then photo_img.Dispose()
+                        photo_img = Nothing
                         Try
                             photo_img = My.Resources.読み込めなかったファイル標識
                         Catch ex_png As Exception
@@ -470,8 +479,8 @@ Png_Convert_Point:
             str = pdf_3rd_obj_MediaBoxSize
             ' The page size is 0.75 of the pixel size, so an 800 x 600 picture gives a MediaBox of
             ' 600 x 450. The content stream uses the same numbers, so the image fills the page.
-            str = str.Replace("WW", CType(photo_img.Width * 0.75, Single).ToString)
-            str = str.Replace("HH", CType(photo_img.Height * 0.75, Single).ToString)
+            str = str.Replace("WW", CType(photo_img.Width * 0.75, Single).ToString(System.Globalization.CultureInfo.InvariantCulture))
+            str = str.Replace("HH", CType(photo_img.Height * 0.75, Single).ToString(System.Globalization.CultureInfo.InvariantCulture))
 
             ary_pdf_file.AddRange(Encoding.ASCII.GetBytes(str))
 
@@ -531,8 +540,8 @@ Png_Convert_Point:
             ' The matrix scales the unit-square image to the page size. For 800 x 600 it reads "q
             ' 600 0 0 450 0 0 cm /Im0 Do Q".
             str = pdf_5th_obj_ShowSize
-            str = str.Replace("WW", CType(photo_img.Width * 0.75, Single).ToString)
-            str = str.Replace("HH", CType(photo_img.Height * 0.75, Single).ToString)
+            str = str.Replace("WW", CType(photo_img.Width * 0.75, Single).ToString(System.Globalization.CultureInfo.InvariantCulture))
+            str = str.Replace("HH", CType(photo_img.Height * 0.75, Single).ToString(System.Globalization.CultureInfo.InvariantCulture))
 
             Buffer_ary = Encoding.ASCII.GetBytes(str)
 
@@ -561,7 +570,7 @@ Png_Convert_Point:
 Next_Image_Point:
             ' Clearing the buffer keeps the next image's page offset equal to fs.Length.
             ary_pdf_file.Clear()            '書き込みデータをクリア
-            photo_img.Dispose()
+            If (photo_img IsNot Nothing) Then photo_img.Dispose()
 
             If (frmPDFConvert.IsDisposed = True) Then
                 Convert_Image_to_PDF_ret = -1

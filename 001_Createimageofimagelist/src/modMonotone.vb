@@ -17,6 +17,7 @@ Module modMonotone
                         srcHeight:=SourceImage.Height,
                         srcUnit:=GraphicsUnit.Pixel,
                         imageAttr:=Attr)
+            If Attr IsNot Nothing Then Attr.Dispose()
         End Using
 
         ' The caller's bitmap is disposed here and must not be used afterwards; clearing this

@@ -343,22 +343,26 @@ File_List_Check_and_Start_err:
             ' Lets a click on the stop button be processed. The stop flag is checked on entry,
             ' after each file and after each subfolder.
             System.Windows.Forms.Application.DoEvents()
-            For Each fName As String In Directory.GetFiles(FolderName)
-                Select Case Path.GetExtension(fName).ToLower
-                    Case ".jpg", ".png", ".gif", ".bmp", ".jpeg", ".webp", ".tif"
-                        File_Folder_Files_Ary.Add(fName)
-                End Select
-                If Folder_search_Stop_Flg Then
-                    Exit For
-                End If
-            Next
+            ' A folder that may not be listed is skipped, and the search goes on.
+            Try
+                For Each fName As String In Directory.GetFiles(FolderName)
+                    Select Case Path.GetExtension(fName).ToLower
+                        Case ".jpg", ".png", ".gif", ".bmp", ".jpeg", ".webp", ".tif"
+                            File_Folder_Files_Ary.Add(fName)
+                    End Select
+                    If Folder_search_Stop_Flg Then
+                        Exit For
+                    End If
+                Next
 
-            For Each fName As String In Directory.GetDirectories(FolderName)
-                Folder_Files_Check(fName, lbl)
-                If Folder_search_Stop_Flg Then
-                    Exit For
-                End If
-            Next
+                For Each fName As String In Directory.GetDirectories(FolderName)
+                    Folder_Files_Check(fName, lbl)
+                    If Folder_search_Stop_Flg Then
+                        Exit For
+                    End If
+                Next
+            Catch ex As UnauthorizedAccessException
+            End Try
         End If
     End Sub
 
@@ -620,14 +624,16 @@ AndAlso File_DirName.IndexOf("$RECYCLE.BIN") < 0 Then
         End If
 
         ' For each gathered path whose leading characters differ from new_dir, new_dir moves up
-        ' one parent level.
+        ' parent levels until they match.
         For Each Path_Name As String In FileAry
-            For N As Integer = 1 To new_dir.Length - 1
+            Dim N As Integer = 1
+            Do While new_dir IsNot Nothing AndAlso N <= new_dir.Length - 1
                 If Path_Name.Substring(0, N) <> new_dir.Substring(0, N) Then
                     new_dir = Path.GetDirectoryName(new_dir)
-                    Exit For
+                    N = 0
                 End If
-            Next
+                N += 1
+            Loop
         Next
 
         ' A drive root has no parent, and GetDirectoryName returns Nothing for it, which VB treats

@@ -95,8 +95,8 @@ Module modOutputImage
             If Title_Draw_Flg = 1 Then
                 ' No page bitmap exists yet, so the title is measured on a Graphics over the
                 ' bundled base image.
-                Using bmp_g = Graphics.FromImage(My.Resources.下地データ)
-                    Dim String_Size = bmp_g.MeasureString(Title_Draw_Text, Title_Draw_Font)
+                Using bmp = My.Resources.下地データ, bmp_g = Graphics.FromImage(bmp)
+                    Dim String_Size = bmp_g.MeasureString(If(Title_Draw_Text = "", "タイトル", Title_Draw_Text), Title_Draw_Font)
                     Title_Height = CInt(String_Size.Height)
                 End Using
             End If
@@ -335,6 +335,7 @@ Module modOutputImage
                 End Try
                 '-------------------------------------------------------------------
                 Output_image = New Bitmap(Output_image_load, thumbnail_Total_Width, thumbnail_Total_Height)
+                Output_image_load.Dispose()
                 Graphics_Work = Nothing
                 Graphics_Work = Graphics.FromImage(Output_image)
                 ' The background covers only the area inside the margins. It is skipped for the
@@ -376,7 +377,9 @@ Module modOutputImage
 
                             Using bmp_g2 = Graphics.FromImage(bmp_a)
                                 bmp_FillRectangle(bmp_g2, thumbnail_Total_Width, thumbnail_Total_Height)
-                                bmp_g2.DrawString(Draw_Title_Text, Title_Draw_Font, New SolidBrush(System.Drawing.Color.FromArgb(255, Title_Draw_Color)), 0, 0)
+                                Using title_brush As New SolidBrush(System.Drawing.Color.FromArgb(255, Title_Draw_Color))
+                                    bmp_g2.DrawString(Draw_Title_Text, Title_Draw_Font, title_brush, 0, 0)
+                                End Using
                                 bmp_g2.Dispose()
                             End Using
                             ' The title is turned 270 degrees and placed centered on the left
@@ -388,7 +391,9 @@ Module modOutputImage
                         End Using
                     Else
                         '空白欄に描写
-                        Graphics_Work.DrawString(Draw_Title_Text, Title_Draw_Font, New SolidBrush(System.Drawing.Color.FromArgb(255, Title_Draw_Color)), (Output_image.Width - String_width) \ 2, Blank_SpaceT)
+                        Using title_brush As New SolidBrush(System.Drawing.Color.FromArgb(255, Title_Draw_Color))
+                            Graphics_Work.DrawString(Draw_Title_Text, Title_Draw_Font, title_brush, (Output_image.Width - String_width) \ 2, Blank_SpaceT)
+                        End Using
                     End If
                 End If
                 '番号
@@ -468,7 +473,7 @@ Module modOutputImage
                             Graphics_Work.DrawImage(thumbnail_image, Draw_X, Draw_Y)
 
                             '次のサムネイル準備
-                            thumbnail_Count += 1
+                            If file_Info <> Span_nullImage_Str Then thumbnail_Count += 1
 
                             Output_State_Str = If(Not English_lang_Flg, "処理済画像", Message_English_Change(179)) &
                                                ": " & thumbnail_Count.ToString & "/" & All_FileName_Count.ToString
@@ -832,8 +837,9 @@ PDF_Output:
                     ' Under Mono, or when Direct_bmp_output is 1, the BMP goes through
                     ' Direct_Bitmpa_File_Create.
                     If Mono_Runtime_Flg OrElse Direct_bmp_output = 1 Then
-                        Dim tmp_OutPut_Bmp = New Bitmap(OutPut_Image)
-                        Direct_Bitmpa_File_Create(tmp_OutPut_Bmp, ImageFile_Output)
+                        Using tmp_OutPut_Bmp = New Bitmap(OutPut_Image)
+                            Direct_Bitmpa_File_Create(tmp_OutPut_Bmp, ImageFile_Output)
+                        End Using
                     Else
                         OutPut_Image.Save(ImageFile_Output, Imaging.ImageFormat.Bmp)
                     End If
@@ -970,7 +976,7 @@ PDF_Output:
     ''' </summary>
     Private Function FormatHHMMSS(ByVal ts As TimeSpan) As String
         Dim hours, minutes As Integer
-        Dim seconds As Integer = CInt(ts.TotalSeconds Mod 60)
+        Dim seconds As Integer = CInt(ts.TotalSeconds) Mod 60
         minutes = CInt(ts.TotalSeconds) \ 60 Mod 60
         hours = CInt(ts.TotalSeconds) \ 3600
         Dim ResultStr = hours & ":" & minutes.ToString("00") & ":" & seconds.ToString("00")

@@ -145,7 +145,9 @@ Module modThumbnail
                                                     modINI.thumbnail_Info_font.Size, New Point(pos_left - phw, 0), StringFormat.GenericDefault)
                                         wdthcover.FillPath(CType(br, Brush), p)
                                         If modINI.thumbnail_Rinkaku_color_width > 0 Then
-                                            wdthcover.DrawPath(New Pen(modINI.thumbnail_Rinkaku_color, modINI.thumbnail_Rinkaku_color_width), p)
+                                            Using pn As New Pen(modINI.thumbnail_Rinkaku_color, modINI.thumbnail_Rinkaku_color_width)
+                                                wdthcover.DrawPath(pn, p)
+                                            End Using
                                         End If
                                     End Using
                                 End Using
@@ -216,7 +218,9 @@ Module modThumbnail
                     ' thm_dummy never asks it to abort.
                     Dim thumbnailimg As Image = orig.GetThumbnailImage(draw_width, draw_height, AddressOf thm_dummy, System.IntPtr.Zero)
                     If modINI.thumbnail_Grayscale = 1 Then
-                        thumbnailimg = Monotone_Image(New Bitmap(thumbnailimg))
+                        Dim srcimg As Image = thumbnailimg
+                        thumbnailimg = Monotone_Image(New Bitmap(srcimg))
+                        srcimg.Dispose()
                     End If
                     thumbnail.DrawImage(thumbnailimg, ImgPosition_X, ImgPosition_Y)
                     thumbnailimg.Dispose()
@@ -384,12 +388,11 @@ Module modThumbnail
                             orig.Dispose()
                         End Using
                     Else
-                        ' Errors from the zip path are swallowed here. They leave thumbnail_image
-                        ' unchanged, set no error flag and give no placeholder.
-                        Try
-                            thumbnail_image = thumbnail_Image_Get(Now_Temp_Image_Get(ImageFileName), thumbnail_Info_str)
-                        Catch ex As Exception
-                        End Try
+                        ' An entry that cannot be read goes to the handler below, which sets the
+                        ' error flag and gives the placeholder.
+                        Dim zip_image As Bitmap = Now_Temp_Image_Get(ImageFileName)
+                        If zip_image Is Nothing Then Throw New InvalidDataException(ImageFileName)
+                        thumbnail_image = thumbnail_Image_Get(zip_image, thumbnail_Info_str)
                     End If
                 End If
             End If
@@ -582,7 +585,9 @@ Module modThumbnail
 
                     Dim thumbnailimg As Image = orig.GetThumbnailImage(draw_width, draw_height, AddressOf thm_dummy, System.IntPtr.Zero)
                     If modINI.thumbnail_Grayscale = 1 Then
-                        thumbnailimg = Monotone_Image(New Bitmap(thumbnailimg))
+                        Dim srcimg As Image = thumbnailimg
+                        thumbnailimg = Monotone_Image(New Bitmap(srcimg))
+                        srcimg.Dispose()
                     End If
                     thumbnail.DrawImage(thumbnailimg, ImgPosition_X, ImgPosition_Y)
                     thumbnailimg.Dispose()
@@ -665,7 +670,7 @@ Module modThumbnail
                 Dim draw_height As Integer = posFilm_HeightSize
                 ' The strip picture is scaled so its height equals the band height. For example, a
                 ' 40x20 picture and a 15 px band give tiles 30 px wide.
-                Dim pic_width As Integer = draw_height * My.Resources.pos_border.Width \ My.Resources.pos_border.Height
+                Dim pic_width As Integer = draw_height * IMg.Width \ IMg.Height
                 Dim change_image As Boolean = False
                 For set_width As Integer = 0 To (orig.Width - (modINI.Blank_SpaceL + modINI.Blank_SpaceR)) Step pic_width
                     draw_width = pic_width
@@ -675,7 +680,7 @@ Module modThumbnail
                         draw_width = orig.Width - set_width - (modINI.Blank_SpaceL + modINI.Blank_SpaceR)
                         Using BlackWhite As New Bitmap(draw_width, draw_height) '幅、高さ
                             Using gF As Graphics = Graphics.FromImage(BlackWhite)
-                                gF.DrawImage(IMg, 0, 0, draw_height * My.Resources.pos_border.Width \ My.Resources.pos_border.Height, draw_height)
+                                gF.DrawImage(IMg, 0, 0, pic_width, draw_height)
                             End Using
 
                             IMg.Dispose()

@@ -15,7 +15,7 @@ Module modWebImage
 
     ''' <summary>
     ''' Runs get_HETML_only on a worker thread and polls every 500 ms for up to 60 s. A worker still
-    ''' running after that is reported as a failure.
+    ''' running after that is waited for and reported as a failure.
     ''' </summary>
     Public Sub web_image_Check_Sub2(ByVal selected_URL_str As String, ByRef lbl As Label)
         If URL_Checking_Flg Then Exit Sub
@@ -55,6 +55,10 @@ Module modWebImage
             sw = Nothing
 
             If th.IsAlive Then
+                Do While th.IsAlive
+                    System.Threading.Thread.Sleep(500)
+                    Application.DoEvents()
+                Loop
                 web_ret = False
             End If
 
@@ -144,8 +148,8 @@ Module modWebImage
                 Dim each_line() As String = webHTMLContent.Split("<")
                 For Each one_line As String In each_line
                     If one_line.ToLower.StartsWith("img") Then
-                        ' get_tag_contain finds the key with a case-sensitive IndexOf, so the
-                        ' upper-case form is rewritten first.
+                        ' get_tag_contain finds the key regardless of case; the upper-case form
+                        ' is still rewritten first.
                         one_line = one_line.Replace("SRC=", "src=")
                         one_line = get_tag_contain("src=", one_line)
                         If one_line <> "" Then
@@ -184,7 +188,7 @@ Module modWebImage
         If fff.ToLower.Contains(">") = False Then Return ""
         fff = fff.Substring(0, fff.IndexOf(">"))
         If fff.ToLower.Contains(charset_str) = False Then Return ""
-        fff = fff.Substring(fff.IndexOf(charset_str) + charset_str.Length)
+        fff = fff.Substring(fff.IndexOf(charset_str, StringComparison.OrdinalIgnoreCase) + charset_str.Length)
         If fff.StartsWith(Convert.ToChar(34)) Then
             fff = fff.Substring(1)
             Return fff.Substring(0, fff.IndexOf(Convert.ToChar(34))).Trim

@@ -53,6 +53,7 @@ Module modWebP
 
         Dim output As IntPtr
         Dim outputByteCount As Integer = WebPEncodeBGRA(bitmapData.Scan0, source.Width, source.Height, bitmapData.Stride, 80, output)
+        source.UnlockBits(bitmapData)
         ' The upper bound is count - 1, so the array holds exactly outputByteCount bytes.
         Dim outputMemory(outputByteCount - 1) As Byte
         Marshal.Copy(output, outputMemory, 0, outputByteCount)
@@ -64,7 +65,7 @@ Module modWebP
 
     ''' <summary>
     ''' A file name takes precedence over the stream. Returns Nothing if the library is unavailable,
-    ''' the file is missing or the header is rejected.
+    ''' the file is missing, the header is rejected or decoding fails.
     ''' </summary>
     Public Function Webp_Convert_Decode(ByVal Input_FileName As String, ByVal st As System.IO.Stream) As Bitmap
         Dim buffer() As Byte = Nothing
@@ -98,7 +99,13 @@ Module modWebP
                 ' bytes per row, so the stride is 304 and the buffer is 304 * height.
                 Dim outputSize As Integer = bitmapData.Stride * height
                 Dim imageRGBA As IntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(outputSize)
-                imageRGBA = WebPDecodeBGRInto(Ptr, size, imageRGBA, outputSize, bitmapData.Stride)
+                If WebPDecodeBGRInto(Ptr, size, imageRGBA, outputSize, bitmapData.Stride) = IntPtr.Zero Then
+                    bmp_ret.UnlockBits(bitmapData)
+                    bmp_ret.Dispose()
+                    GCH.Free()
+                    Marshal.FreeHGlobal(imageRGBA)
+                    Return Nothing
+                End If
                 Dim bmpValue(outputSize - 1) As Byte
                 ' Both buffers use the same stride, so the rows line up byte for byte, padding
                 ' included.
@@ -108,6 +115,8 @@ Module modWebP
                 GCH.Free()
                 Marshal.FreeHGlobal(imageRGBA)
                 Return bmp_ret
+            Else
+                GCH.Free()
             End If
         End If
         Return Nothing

@@ -30,7 +30,9 @@ Module modZipping
                                         Return modWebP.Webp_Convert_Decode(Nothing, entry_file_stream)
                                     End If
 
-                                    Return New Bitmap(entry_file_stream)
+                                    Using stream_bitmap As New Bitmap(entry_file_stream)
+                                        Return New Bitmap(stream_bitmap)
+                                    End Using
                                 End Using
                             End If
                         Catch ex As Exception

@@ -226,7 +226,7 @@ Partial Public Class Form1
             If Title_Draw_Flg = 1 Then
                 ' The resource image only supplies a Graphics to measure the title text with.
                 ' Nothing is drawn on it.
-                Using oGraphics As Graphics = Graphics.FromImage(My.Resources.下地データ)
+                Using oBaseImage As Image = My.Resources.下地データ, oGraphics As Graphics = Graphics.FromImage(oBaseImage)
                     Dim move_sizef As SizeF = oGraphics.MeasureString(Title_Draw_Text, Title_Draw_Font)
                     Output_TitleBar_Height = CInt(move_sizef.Height)
                     oGraphics.Dispose()

@@ -330,10 +330,8 @@ Partial Public Class Form1
                             ' If the chosen file is already the working file, nothing is
                             ' copied and the settings are simply reloaded.
                             If ini_FileName <> ofd.FileName Then
-                                '現在のiniファイルを削除する。
-                                File.Delete(ini_FileName)
-                                'ofd.FileName を、iniファイルとしてコピーする。
-                                File.Copy(ofd.FileName, ini_FileName)
+                                'ofd.FileName を、iniファイルとして上書きコピーする。
+                                File.Copy(ofd.FileName, ini_FileName, True)
                             End If
                             ' ReLoad_Flg is True only for the duration of this Form1_Load
                             ' call, so the load code can tell a reload from start-up. If
@@ -527,7 +525,7 @@ Partial Public Class Form1
         '+++++++++++++++++++++++++++++++++++++++++++++
         Using cdlg As New ColorDialog
             '最初に選択されている色
-            cdlg.Color = thumbnail_Info_color
+            cdlg.Color = Title_Draw_Color
             'ユーザー設定色の作成ボタンを使用可能にする
             cdlg.AllowFullOpen = True
             '単色のみ使用できるようにする
@@ -548,7 +546,7 @@ Partial Public Class Form1
         '+++++++++++++++++++++++++++++++++++++++++++++
         Using cdlg As New ColorDialog
             '最初に選択されている色
-            cdlg.Color = thumbnail_Info_color
+            cdlg.Color = Output_Background_Color
             'ユーザー設定色の作成ボタンを使用可能にする
             cdlg.AllowFullOpen = True
             '単色のみ使用できるようにする

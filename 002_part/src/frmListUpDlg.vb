@@ -259,6 +259,9 @@ L1:
                     ' instead.
                     Me.Enabled = False
                     Application.DoEvents()
+                    Dim oldImg As Image = PictureBox1.Image
+                    PictureBox1.Image = Nothing
+                    If oldImg IsNot Nothing Then oldImg.Dispose()
                     Try
                         PictureBox1.Image = Image.FromFile(ListBox1.SelectedItem)
                     Catch ex As Exception
@@ -280,7 +283,7 @@ L1:
             'Filterプロパティに最初に表示される種類を先頭にして
             'ファイルの種類を「|」で区切って指定
             With ofd
-                .Filter = "画像ファイル|*.jpg;*.bmp;*.gif;*.png"
+                .Filter = "画像ファイル|*.jpg;*.jpeg;*.bmp;*.gif;*.png"
                 .Multiselect = True
                 If .ShowDialog() = DialogResult.OK Then
                     'OKボタンがクリックされたとき選択されているファイル名を取得

@@ -63,7 +63,7 @@ Public Class frmPDFConvert一覧
                             End If
                             ' The PDF is named after the folder, e.g. a folder "Trip" gives
                             ' Trip.pdf, joined by FilePath_Combine.
-                            Output_pdf_Path = FilePath_Combine(System.IO.Path.GetFileNameWithoutExtension(Select_Folder_str) & ".pdf")
+                            Output_pdf_Path = FilePath_Combine(System.IO.Path.GetFileName(Select_Folder_str) & ".pdf")
                             Last_Input_Path = Select_Folder_str
                         Else
                             GoTo Err_Close

@@ -104,7 +104,9 @@ Public Class frmプレビュー用
                         g.FillRectangle(Brushes.LightSteelBlue, 0, 0, 314, 235)
                         g.FillRectangle(Brushes.MediumSeaGreen, 30, 30, 70, 70)
                         g.DrawEllipse(Pens.Salmon, -50, -60, 300, 200)
-                        g.DrawString("あ", New Font(Me.Font.Name, 60, FontStyle.Bold), Brushes.DarkGreen, 200, 150)
+                        Using fnt As New Font(Me.Font.Name, 60, FontStyle.Bold)
+                            g.DrawString("あ", fnt, Brushes.DarkGreen, 200, 150)
+                        End Using
                         g.Dispose()
 
                         PictureBox1.Image = CType(thumbnail_Image_Get(bmp.Clone, txt_sfx), Image)

@@ -83,6 +83,7 @@ Module modBitmap直接作成
 
             ' Bitmap のデータを配列に変換する
             Marshal.Copy(ptr, image_bytes, 0, image_bytes.Length)
+            bm.UnlockBits(bmpDst)
 
             ' Each output row is padded to a multiple of 4 bytes. Example: width 5 gives 15 bytes,
             ' padded to 16; height 10 gives 160 pixel bytes and a 214-byte file.
@@ -242,7 +243,7 @@ Module modBitmap直接作成
             Rtn_Code = 1
 
 Bitmpa_File_Create_END:
-            bstr.Close()
+            If bstr IsNot Nothing Then bstr.Close()
             bstr = Nothing
 
             'いちおう解放

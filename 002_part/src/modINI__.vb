@@ -103,7 +103,9 @@ Module modINI関係
 
     'INI書込
     Public Sub PutIni(ByVal ApName As String, ByVal KeyName As String, ByVal Param As String, ByVal Filename As String)
-        WritePrivateProfileString(ApName, KeyName, Param, Filename)
+        If Not WritePrivateProfileString(ApName, KeyName, Param, Filename) Then
+            MsgBox(Filename & vbCrLf & New System.ComponentModel.Win32Exception(System.Runtime.InteropServices.Marshal.GetLastWin32Error()).Message, MsgBoxStyle.Exclamation)
+        End If
     End Sub
 
     'INI読込

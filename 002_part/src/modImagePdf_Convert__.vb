@@ -159,6 +159,8 @@ Module modImagePdf_Convert一覧
 
             ' A disposed form is treated as cancellation.
             If frmPDFConvert一覧.IsDisposed = True Then
+                Convert_Image_to_PDF_ret = -1
+                Call PDF_Files_Dispose_Sub()
                 Convert_Image_List.Clear()
                 Convert_Image_List = New ArrayList
                 Convert_Image_FilePath_List.Clear()
@@ -217,6 +219,7 @@ Module modImagePdf_Convert一覧
                             "上書きできないファイルか、" & vbCrLf_str & _
                             "書き込みできない場所への、" & vbCrLf_str & _
                             "出力指定である可能性が考えられます。", "ファイル作成エラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Convert_Image_to_PDF_ret = -1
             GoTo ExitLabel
 
         End Try
@@ -301,9 +304,11 @@ Module modImagePdf_Convert一覧
 
                 Try
 
-                    ' A JPEG source needs no re-encoding. ImageConverter returns its bytes without
+                    ' An RGB JPEG source needs no re-encoding. ImageConverter returns its bytes without
                     ' applying Jpg_Quality_Flg.
-                    If img_this.RawFormat.Equals(Imaging.ImageFormat.Jpeg) = True Then
+                    If img_this.RawFormat.Equals(Imaging.ImageFormat.Jpeg) = True AndAlso _
+                       img_this.PixelFormat = Imaging.PixelFormat.Format24bppRgb AndAlso _
+                       (img_this.Flags And (CInt(ImageFlags.ColorSpaceGray) Or CInt(ImageFlags.ColorSpaceCmyk) Or CInt(ImageFlags.ColorSpaceYcck))) = 0 Then
                         Dim bc As ImageConverter = New ImageConverter()
                         Image_byte = CType(bc.ConvertTo(img_this, GetType(Byte())), Byte())
                         Exit Do
@@ -425,8 +430,8 @@ JumpLabel:
             tmp_str = pdf_3rd_obj_MediaBoxSize
             ' Pixels times 0.75 converts 96 dpi pixels to 72 dpi points. For example, 800 × 600 px
             ' becomes a 600 × 450 pt page.
-            tmp_str = tmp_str.Replace("WW", CSng(img_this.Width * 0.75).ToString)
-            tmp_str = tmp_str.Replace("HH", CSng(img_this.Height * 0.75).ToString)
+            tmp_str = tmp_str.Replace("WW", CSng(img_this.Width * 0.75).ToString(System.Globalization.CultureInfo.InvariantCulture))
+            tmp_str = tmp_str.Replace("HH", CSng(img_this.Height * 0.75).ToString(System.Globalization.CultureInfo.InvariantCulture))
             ary_pdf_file.AddRange(System.Text.Encoding.ASCII.GetBytes(tmp_str))
 
             ary_pdf_file.AddRange(pdf_3rd_obj_Resources)
@@ -471,8 +476,8 @@ JumpLabel:
 
             '<<長さ>>
             tmp_str = pdf_5th_obj_ShowSize
-            tmp_str = tmp_str.Replace("WW", CSng(img_this.Width * 0.75).ToString)
-            tmp_str = tmp_str.Replace("HH", CSng(img_this.Height * 0.75).ToString)
+            tmp_str = tmp_str.Replace("WW", CSng(img_this.Width * 0.75).ToString(System.Globalization.CultureInfo.InvariantCulture))
+            tmp_str = tmp_str.Replace("HH", CSng(img_this.Height * 0.75).ToString(System.Globalization.CultureInfo.InvariantCulture))
 
             Write_Bytes = System.Text.Encoding.ASCII.GetBytes(tmp_str)
 

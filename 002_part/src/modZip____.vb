@@ -22,8 +22,8 @@ Module modZip扱い周り
         Try
             Temp_Item = copy_fileObject.Item(temp_imgfile_Page_No)
             ' A bad page number or a missing objOutput throws here, and the catch returns Nothing.
-            objOutput.CopyHere(Temp_Item, FOF_RENAMEONCOLLISION Or FOF_SILENT Or FOF_NOCONFIRMATION Or FOF_NOERRDIALOG)
-            temp_imgfile_path = System.IO.Path.Combine(Temp_Folder_Path, Temp_Item.Name)
+            objOutput.CopyHere(Temp_Item, FOF_SILENT Or FOF_NOCONFIRMATION Or FOF_NOERRDIALOG)
+            temp_imgfile_path = System.IO.Path.Combine(Temp_Folder_Path, System.IO.Path.GetFileName(Temp_Item.Path.ToString))
         Catch ex As Exception
             temp_imgfile_path = ""
             Return Nothing
@@ -37,7 +37,9 @@ Module modZip扱い周り
             Try
                 Dim imgBmp As Bitmap = Nothing
                 Using StreamObj As New System.IO.FileStream(temp_imgfile_path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
-                    imgBmp = New System.Drawing.Bitmap(StreamObj)
+                    Using StreamBmp As New System.Drawing.Bitmap(StreamObj)
+                        imgBmp = New System.Drawing.Bitmap(StreamBmp)
+                    End Using
                     StreamObj.Close()
                 End Using
                 Return imgBmp

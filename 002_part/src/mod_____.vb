@@ -300,6 +300,7 @@ Err_File_List_Check_and_Start:
         ' DoEvents lets the stop button's click be handled during a long search.
         System.Windows.Forms.Application.DoEvents()
 
+        Try
         For Each FileName As String In Directory.GetFiles(FolderName)
 
             Select Case Path.GetExtension(FileName).ToLower
@@ -314,6 +315,8 @@ Err_File_List_Check_and_Start:
             Call Folder_Files_Check(strDirectory, lbl)
             If Folder_search_Stop_Flg = True Then Exit For
         Next
+        Catch ex As UnauthorizedAccessException
+        End Try
     End Sub
     ''' <summary>
     ''' True means a search is running: this shows the stop button and disables the tabs, menu and

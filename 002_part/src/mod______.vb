@@ -44,7 +44,9 @@ Module mod出力画像作成
             '事前にタイトル部分のサイズを調べておく
             If Title_Draw_Flg = 1 Then
                 Using tmp_G As Graphics = Graphics.FromImage(My.Resources.下地データ)
-                    Dim tmp_T_Draw As SizeF = tmp_G.MeasureString(Title_Draw_Text, Title_Draw_Font)
+                    Dim tmp_T_Text As String = Title_Draw_Text
+                    If tmp_T_Text = "" Then tmp_T_Text = "タイトル"
+                    Dim tmp_T_Draw As SizeF = tmp_G.MeasureString(tmp_T_Text, Title_Draw_Font)
                     ' This is measured before any page bitmap exists, because the rows-per-page
                     ' count needs it. The SizeF height is converted to whole pixels.
                     Title_Draw_Height = tmp_T_Draw.Height
@@ -214,6 +216,7 @@ Module mod出力画像作成
 
                     '描画用データの準備
                     tmpBit = New Bitmap(ImageBase, paint_x_i, paint_Y)
+                    ImageBase.Dispose()
                     G = Nothing
                     G = Graphics.FromImage(tmpBit)
                     If waku_info_str_Flg <> 3 Then
@@ -252,7 +255,9 @@ Module mod出力画像作成
                         Dim pos_x_Midle As Integer = Draw_Title_Size.Width '中央ポジション指定
                         ' Centres the title horizontally. For example, a 900 px page and 300 px
                         ' text give x = 300.
-                        G.DrawString(tmp_Title_Text, Title_Draw_Font, New SolidBrush(Color.FromArgb(255, Title_Draw_Color)), (tmpBit.Width - pos_x_Midle) \ 2, 0)
+                        Using Title_B As New SolidBrush(Color.FromArgb(255, Title_Draw_Color))
+                            G.DrawString(tmp_Title_Text, Title_Draw_Font, Title_B, (tmpBit.Width - pos_x_Midle) \ 2, 0)
+                        End Using
                     End If
                     Dim Ok_Count As Integer = 0 '表示された件数カウント     
                     For Each ThumFIleName As String In target_FileName
@@ -264,14 +269,14 @@ Module mod出力画像作成
                             'ファイル名のみ
                             If zip_file_flg = False Then
                                 NamePreString = Path.GetFileName(ThumFIleName)
-                            Else
+                            ElseIf ThumFIleName <> "Span_nullImage_Str" Then
                                 NamePreString = copy_fileObject.Item(CInt(ThumFIleName)).Name
                             End If
                         ElseIf thumbnail_Info_Flg = 3 Then
                             '拡張子を除いたファイル名
                             If zip_file_flg = False Then
                                 NamePreString = Path.GetFileNameWithoutExtension(ThumFIleName)
-                            Else
+                            ElseIf ThumFIleName <> "Span_nullImage_Str" Then
                                 'Zipの場合は一時フォルダからの切り出しのため
                                 NamePreString = copy_fileObject.Item(CInt(ThumFIleName)).Name
                                 ' The zip entry name is joined to a folder only to strip its
@@ -363,7 +368,7 @@ Module mod出力画像作成
                                 G.DrawImage(SmallImage, tmp_x, Draw_Pos_Y)
 
                                 '各変数の更新
-                                Cnt_j += 1
+                                If ThumFIleName <> "Span_nullImage_Str" Then Cnt_j += 1
                                 paint_x_counting += 1
                                 ' Only cells drawn without a read error count. A page where every
                                 ' file failed is neither saved nor numbered.
@@ -698,7 +703,7 @@ Defalt_Bmp_Save:
             Dim Deny_Str As String = _
                "\" & "a" & "/" & "a" & "," & "a" & ";" & "a" & ":" & "a" & "*" & "a" & "?" & "a" & Convert.ToChar(&H22) & _
                "a" & "<" & "a" & ">" & "a" & Convert.ToChar(&H7C) & "a" & "$" & "a" & "%" & "a" & "#" & "a" & "!" & "a" & _
-               "&" & " " & Convert.ToChar(&H27) & "a" & "@" & "a" & Convert.ToChar(&HD) & "a" & _
+               "&" & "a" & Convert.ToChar(&H27) & "a" & "@" & "a" & Convert.ToChar(&HD) & "a" & _
                Convert.ToChar(&HA) & "a" & Convert.ToChar(&H0) & "a" & "：" & "a" & Convert.ToChar(&HFF) & _
                "a" & "~" & "a" & Convert.ToChar(&HFE) & "a" & "'" & "a" & Convert.ToChar(&H3F)
             Dim Input_Title As String = InputBox_Show("画像ファイルの、接頭語となる文字を、指定してください。", "接頭語・変更", SaveFileCName)

@@ -264,7 +264,9 @@ Module modサムネイル画像作成
             If SmoothingMode_Flg = 2 Then
                 ' GetThumbnailImage requires an abort callback. The fast path passes thm_dummy for
                 ' it.
-                graph.DrawImage(orig.GetThumbnailImage(nW, nH, AddressOf thm_dummy, IntPtr.Zero), left, top)
+                Using thumb_img As Image = orig.GetThumbnailImage(nW, nH, AddressOf thm_dummy, IntPtr.Zero)
+                    graph.DrawImage(thumb_img, left, top)
+                End Using
             Else
                 graph.DrawImage(orig, left, top, nW, nH)
             End If
@@ -539,7 +541,9 @@ Module modサムネイル画像作成
 
             '画像をセンタリングして描＿画する (第五引数) GetThumbnailImageAbortは必要があるな
             If SmoothingMode_Flg = 2 Then
-                graph.DrawImage(orig.GetThumbnailImage(nW, nH, AddressOf thm_dummy, IntPtr.Zero), left, top)
+                Using thumb_img As Image = orig.GetThumbnailImage(nW, nH, AddressOf thm_dummy, IntPtr.Zero)
+                    graph.DrawImage(thumb_img, left, top)
+                End Using
             Else
                 graph.DrawImage(orig, left, top, nW, nH)
             End If
@@ -610,7 +614,10 @@ Module modサムネイル画像作成
                 Dim heightSize As Integer = posFilm_HeightSize
                 ' The tile width keeps the resource's aspect ratio. Example: a 30x20 resource with
                 ' heightSize 14 gives 21.
-                Dim widthSize As Integer = (heightSize * My.Resources.pos_border.Width) \ My.Resources.pos_border.Height
+                Dim widthSize As Integer
+                Using pos_size_img As Image = My.Resources.pos_border
+                    widthSize = (heightSize * pos_size_img.Width) \ pos_size_img.Height
+                End Using
                 ' The bound is inclusive, so the last tile may run past the right edge and is
                 ' clipped.
                 For x As Integer = 0 To orig.Width Step widthSize

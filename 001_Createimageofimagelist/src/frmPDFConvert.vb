@@ -49,7 +49,7 @@ Public Class frmPDFConvert
                                 GoTo Close_Control_Exit
                             End If
 
-                            Output_pdf_Path = FilePath_Combine(IO.Path.GetFileNameWithoutExtension(StrPath2) & ".pdf")
+                            Output_pdf_Path = FilePath_Combine(IO.Path.GetFileName(StrPath2) & ".pdf")
                             ' Remember the folder only when it held usable images.
                             Last_Input_Path = StrPath2
 

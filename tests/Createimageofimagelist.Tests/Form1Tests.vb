@@ -59,6 +59,8 @@ Public Class Form1Tests
                          Assert.Equal(420, thumbnail_width)
                          Assert.Equal(420D, Forms.Form1.numWidth.Value)
                          Assert.Equal(2970, Output_height)
+                         Forms.Form1.A4ToolStripMenuItem_Click(Forms.Form1.ContactSheetToolStripMenuItem, Nothing)
+                         Assert.Equal(3000D, Forms.Form1.numOutput_height.Value)
                          Forms.Form1.Close()
                      End Sub, DialogResult.Yes, DialogResult.OK)
     End Sub

@@ -11,6 +11,14 @@ Public Class OutputTests
                          Using img = Image.FromFile(made(0))
                              Assert.Equal(3 * thumbnail_width, img.Width)
                          End Using
+                         ' An empty title still draws the default title, which gets its room.
+                         Title_Draw_Flg = 1
+                         Title_Draw_Text = ""
+                         File.Delete(made(0))
+                         Assert.True(File_List_Check_and_Start(files, False, False, Forms.Form1))
+                         Using img = Image.FromFile(Outputs(out, "list_img*.jpg").Single)
+                             Assert.True(img.Height > thumbnail_height)
+                         End Using
                          Assert.True(Forms.Form1.Enabled)
                          Forms.Form1.Close()
                      End Sub)
@@ -18,7 +26,7 @@ Public Class OutputTests
 
     <Fact>
     Public Sub Excel_format_writes_a_workbook_holding_the_pictures_each_in_its_cell()
-        Dim across As String = "", down As String = ""
+        Dim across As String = "", down As String = "", paged As String = ""
         UiThread.Run(Sub()
                          Forms.Form1.Show()
                          across = ResetSettings()
@@ -26,6 +34,12 @@ Public Class OutputTests
                          Assert.True(File_List_Check_and_Start(MakeImages(NewFolder("in"), 3), False, False, Forms.Form1))
                          down = ResetSettings()
                          Forms.Form1.PhotoReportFormToolStripMenuItem.PerformClick()
+                         Assert.True(File_List_Check_and_Start(MakeImages(NewFolder("in"), 3), False, False, Forms.Form1))
+                         ' One thumbnail across and two down: the page breaks after the second row.
+                         paged = ResetSettings()
+                         Output_Image_Format = 5
+                         Output_width = thumbnail_width
+                         Output_height = 2 * thumbnail_height
                          Assert.True(File_List_Check_and_Start(MakeImages(NewFolder("in"), 3), False, False, Forms.Form1))
                          Assert.True(Forms.Form1.Visible)
                          Assert.True(Forms.Form1.Enabled)
@@ -46,6 +60,12 @@ Public Class OutputTests
         For i As Integer = 1 To 2
             Assert.True(rows(i).Item1 >= rows(i - 1).Item2)
         Next
+        Using zip = IO.Compression.ZipFile.OpenRead(Path.Combine(paged, "list_img.xlsx"))
+            Dim sheet = XDocument.Load(zip.GetEntry("xl/worksheets/sheet1.xml").Open())
+            Assert.Equal({"2"}, sheet.Descendants.Where(Function(e) e.Name.LocalName = "brk").Select(Function(e) e.Attribute("id").Value))
+        End Using
+        ' Column letters for the numbered edge: 26 is the last single letter.
+        Assert.Equal({"A", "Z", "AA", "AZ"}, {1, 26, 27, 52}.Select(Function(c) Excel_Number_to_ColString(c)))
     End Sub
 
     Private Function Anchors(book As String, axis As String) As List(Of Tuple(Of Long, Long))

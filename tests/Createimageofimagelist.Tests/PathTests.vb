@@ -37,7 +37,7 @@ Public Class PathTests
                          SaveFileC_TrueName_Set(files)
                          Assert.Equal("beach-Results-img0", SaveFileC_TrueName)
                          SaveFileCName = "x$f"
-                         SaveFileC_TrueName_Set({files(0), MakeImages(folder, 1)(0)})
+                         SaveFileC_TrueName_Set({MakeImages(Path.Combine(folder, "beach", "day1"), 1)(0), MakeImages(folder, 1)(0)})
                          Assert.Equal("xHoliday", SaveFileC_TrueName)
                      End Sub)
     End Sub

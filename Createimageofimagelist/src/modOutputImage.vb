@@ -44,7 +44,7 @@ Module modOutputImage
             ' so every earlier Exit Sub leaves nothing to restore.
             If Output_Image_Making_Flg Then Exit Sub
 
-            Dim CharCode的な As String
+            Dim Output_File_Path As String
             Dim thumbnail_Count As Integer
             Dim Output_image_load As System.Drawing.Image
             Dim Output_image As Bitmap
@@ -161,7 +161,7 @@ Module modOutputImage
             ' + 1 = 3. With no files it gives 1, because -1 \ 12 truncates to 0, yet the loop at
             ' 193 exits before drawing anything.
             Page_Total = (All_FileName_Count - 1) \ thumbnail_Total + 1
-            CharCode的な = ""
+            Output_File_Path = ""
 
             If Msgbox_Show_Flg = 1 AndAlso Demo_Mode_Flg = 0 Then
                 If Not English_lang_Flg Then
@@ -551,7 +551,7 @@ Module modOutputImage
                         '--------------------------------------------------
                         '画像保存処理
                         '--------------------------------------------------
-                        CharCode的な = ImageFile_Output(Output_image, SaveFileC_TrueName & "[" & Page_Count.ToString("000") & "]", False, Output_Directory_Info)
+                        Output_File_Path = ImageFile_Output(Output_image, SaveFileC_TrueName & "[" & Page_Count.ToString("000") & "]", False, Output_Directory_Info)
                         Page_Count += 1
                     End If
                 End If
@@ -593,7 +593,7 @@ PDF_Output:
                     Output_Image_Make_Cancel_Flg = True
                     Temp_Image_Delete_For_PDF()
                 Else
-                    CharCode的な = Output_pdf_Path
+                    Output_File_Path = Output_pdf_Path
                     frmPDFConvert.ShowDialog()
                 End If
             End If
@@ -639,7 +639,7 @@ PDF_Output:
                 Else
                     ' Success is judged by the last written file still existing; for PDF that is
                     ' the PDF path set at 494.
-                    If Page_Count = 0 OrElse Not System.IO.File.Exists(CharCode的な) Then
+                    If Page_Count = 0 OrElse Not System.IO.File.Exists(Output_File_Path) Then
                         MessageBox.Show(If(Not English_lang_Flg,
                                            "残念ながら、" & vbCrLf_str &
                                            "今回、処理したファイルが、全て、壊れていたり、" & vbCrLf_str &
@@ -649,7 +649,7 @@ PDF_Output:
                     Else
                         ' One page or a PDF offers to open the file; several pages offer to open
                         ' the folder.
-                        If (Page_Count = 1 OrElse Output_Image_Format = 4) AndAlso System.IO.File.Exists(CharCode的な) Then
+                        If (Page_Count = 1 OrElse Output_Image_Format = 4) AndAlso System.IO.File.Exists(Output_File_Path) Then
                             frm.Activate()
                             frm.TopMost = True
                             Call SetForegroundWindow(frm.Handle)
@@ -662,20 +662,20 @@ PDF_Output:
                                            Message_English_Change(183) & vbCrLf_str &
                                            Message_English_Change(140) & " : " & Page_Count.ToString & vbCrLf_str &
                                            Total_time), "処理終了", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = vbYes Then
-                                If System.IO.File.Exists(CharCode的な) Then
+                                If System.IO.File.Exists(Output_File_Path) Then
                                     'ファイルが存在する場合
                                     Try
-                                        Process.Start(New ProcessStartInfo(CharCode的な) With {
+                                        Process.Start(New ProcessStartInfo(Output_File_Path) With {
                                     .UseShellExecute = True})
                                     Catch ex As Exception
                                         MessageBox.Show(If(Not English_lang_Flg,
                                                        "開くファイルが見つかりませんでした。",
-                                                       Message_English_Change(1)) & vbCrLf_str & CharCode的な, "ファイル不明", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                                       Message_English_Change(1)) & vbCrLf_str & Output_File_Path, "ファイル不明", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                     End Try
                                 Else
                                     MessageBox.Show(If(Not English_lang_Flg,
                                                 "開くファイルが見つかりませんでした。",
-                                                Message_English_Change(1)) & vbCrLf_str & CharCode的な, "ファイル不明", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                                Message_English_Change(1)) & vbCrLf_str & Output_File_Path, "ファイル不明", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                             End If
                         Else
@@ -712,7 +712,7 @@ PDF_Output:
                 End If
             Else
                 ' With message boxes off, the outcome is signalled only by a sound.
-                If Output_Image_Make_Cancel_Flg OrElse Page_Count = 0 OrElse Not System.IO.File.Exists(CharCode的な) Then
+                If Output_Image_Make_Cancel_Flg OrElse Page_Count = 0 OrElse Not System.IO.File.Exists(Output_File_Path) Then
                     My.Computer.Audio.PlaySystemSound(
                          System.Media.SystemSounds.Exclamation)
                 Else
@@ -835,10 +835,10 @@ PDF_Output:
                     If Output_Overwrite_Check(ImageFile_Output, False) Then Exit Function
 
                     ' Under Mono, or when Direct_bmp_output is 1, the BMP goes through
-                    ' Direct_Bitmpa_File_Create.
+                    ' Direct_Bitmap_File_Create.
                     If Mono_Runtime_Flg OrElse Direct_bmp_output = 1 Then
                         Using tmp_OutPut_Bmp = New Bitmap(OutPut_Image)
-                            Direct_Bitmpa_File_Create(tmp_OutPut_Bmp, ImageFile_Output)
+                            Direct_Bitmap_File_Create(tmp_OutPut_Bmp, ImageFile_Output)
                         End Using
                     Else
                         OutPut_Image.Save(ImageFile_Output, Imaging.ImageFormat.Bmp)

@@ -718,17 +718,17 @@ Module modThumbnail
         '画像の中央部切り抜き
         Dim Img_Width As Integer = bmpBase.Width
         Dim Img_Height As Integer = bmpBase.Height
-        Dim five As Integer = 0
+        Dim crop_size As Integer = 0
         If Img_Width >= Img_Height Then
-            five = CInt(Max_Width * Img_Height / Max_Height)
+            crop_size = CInt(Max_Width * Img_Height / Max_Height)
 
 
-            If five < Img_Width Then
+            If crop_size < Img_Width Then
                 If Mono_Runtime_Flg = True Then
                     Call Image_bmp_To_NewBmp_Convert(bmpBase)
                 End If
-                five = (Img_Width - five) \ 2
-                Dim rct As Rectangle = New Rectangle(five, 0, Img_Width - five * 2, Img_Height)
+                crop_size = (Img_Width - crop_size) \ 2
+                Dim rct As Rectangle = New Rectangle(crop_size, 0, Img_Width - crop_size * 2, Img_Height)
 
                 Using BmpTmp As Bitmap = bmpBase.Clone(rct, bmpBase.PixelFormat)
                     ' The caller's bitmap is replaced through ByRef. The old one is disposed.
@@ -740,14 +740,14 @@ Module modThumbnail
                 End Using
             End If
         Else
-            five = CInt(Max_Height * Img_Width / Max_Width)
+            crop_size = CInt(Max_Height * Img_Width / Max_Width)
 
 
-            If five < Img_Height Then
+            If crop_size < Img_Height Then
                 If Mono_Runtime_Flg = True Then Call Image_bmp_To_NewBmp_Convert(bmpBase)
 
-                five = (Img_Height - five) \ 2
-                Dim rct As Rectangle = New Rectangle(0, five, Img_Width, Img_Height - five * 2)
+                crop_size = (Img_Height - crop_size) \ 2
+                Dim rct As Rectangle = New Rectangle(0, crop_size, Img_Width, Img_Height - crop_size * 2)
 
                 Using BmpTmp As Bitmap = bmpBase.Clone(rct, bmpBase.PixelFormat)
                     bmpBase.Dispose()

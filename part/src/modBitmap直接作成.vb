@@ -29,7 +29,7 @@ Module modBitmap直接作成
     '      引数
     '       　in  bm          ...   元画像
     ' 　    　　in  Output_bmp_Path     ...   出力する Bitmap 画像ファイル名 ( フルパス )
-    Public Function Direct_Bitmpa_File_Create(ByRef bm As Bitmap, ByVal Output_bmp_Path As String) As Integer
+    Public Function Direct_Bitmap_File_Create(ByRef bm As Bitmap, ByVal Output_bmp_Path As String) As Integer
         ' 戻り値 [ 1 = 正常終了 , -1 , -99 = 異常終了 ]
 
         Dim Rtn_Code As Integer = 0
@@ -105,7 +105,7 @@ Module modBitmap直接作成
             Catch ex As Exception
                 ' エラーのときは、異常終了する
                 Rtn_Code = -1
-                GoTo Bitmpa_File_Create_END
+                GoTo Bitmap_File_Create_END
             End Try
 
 
@@ -193,7 +193,7 @@ Module modBitmap直接作成
             Catch ex As Exception
                 ' エラーのときは、異常終了する
                 Rtn_Code = -1
-                GoTo Bitmpa_File_Create_END
+                GoTo Bitmap_File_Create_END
             End Try
 
             ' データはY軸逆向き
@@ -233,7 +233,7 @@ Module modBitmap直接作成
                 Catch ex As Exception
                     ' エラーのときは、異常終了する
                     Rtn_Code = -1
-                    GoTo Bitmpa_File_Create_END
+                    GoTo Bitmap_File_Create_END
                 End Try
 
                 '  書き込んだら、クリアする。
@@ -242,7 +242,7 @@ Module modBitmap直接作成
 
             Rtn_Code = 1
 
-Bitmpa_File_Create_END:
+Bitmap_File_Create_END:
             If bstr IsNot Nothing Then bstr.Close()
             bstr = Nothing
 

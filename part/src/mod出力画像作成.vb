@@ -620,7 +620,7 @@ Defalt_Bmp_Save:
 
             If Mono_Runtime_Flg = True Then
                 'BMp保存に時間がかかるため、超高速のBimap作成プログラムを用いてみる
-                Direct_Bitmpa_File_Create(New Bitmap(OutPut_Image), ImageFile_Output)
+                Direct_Bitmap_File_Create(New Bitmap(OutPut_Image), ImageFile_Output)
             Else
                 OutPut_Image.Save(ImageFile_Output, Imaging.ImageFormat.Bmp)
             End If

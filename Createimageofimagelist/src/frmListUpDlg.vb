@@ -244,7 +244,7 @@ L1:
                 ' splitting turns "a.jpg***b.png***" into "a.jpg", "b.png" and a trailing empty
                 ' entry. Entries that no longer exist on disk and fail web_image_check are
                 ' dropped.
-                Dim sAry As String() = data.Replace("***", "*").Split("*"c)
+                Dim sAry As String() = data.Replace(item_stop_str, "*").Split("*"c)
 
                 For Each s As String In sAry
                     If File.Exists(s) OrElse web_image_check(s) Then
@@ -261,10 +261,10 @@ L1:
 
         Dim iExStyle As Integer
 
-        iExStyle = GetWindowLong(ListBox1.Handle, -20)
+        iExStyle = GetWindowLong(ListBox1.Handle, GWL_EXSTYLE)
         ' OR-ing keeps the extended style bits the list box already has.
-        iExStyle = iExStyle Or 8192 Or 4096 'ここでスタイルを定義
-        SetWindowLong(ListBox1.Handle, -20, CType(iExStyle, IntPtr)) 'ここで指定
+        iExStyle = iExStyle Or WS_EX_RTLREADING Or WS_EX_RIGHT 'ここでスタイルを定義
+        SetWindowLong(ListBox1.Handle, GWL_EXSTYLE, CType(iExStyle, IntPtr)) 'ここで指定
 
     End Sub
 
@@ -536,7 +536,7 @@ L1:
                     ' 書き込む
                     For aa As Integer = 0 To ListBox1.Items.Count - 1
                         ' Each entry is followed by "***", which is the separator Load splits on.
-                        sw2.Write(ListBox1.Items.Item(aa).ToString & "***")
+                        sw2.Write(ListBox1.Items.Item(aa).ToString & item_stop_str)
                         sw2.Flush()
                     Next
                     ' 閉じる

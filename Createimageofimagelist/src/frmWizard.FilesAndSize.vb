@@ -523,7 +523,7 @@ Jump4:
 
                 ' The saved list is separated by '*', with "***" collapsed to one separator first.
                 ' Entries that are neither existing files nor accepted web addresses are dropped.
-                str = sr.ReadToEnd.Replace("***", "*").Split("*"c)
+                str = sr.ReadToEnd.Replace(item_stop_str, "*").Split("*"c)
 
                 For Each s1 In str
 
@@ -539,9 +539,9 @@ Jump4:
 
         Me.Button2.BackColor = Color.Linen
         If Mono_Runtime_Flg = False Then Me.Label5.Text = If(English_lang_Flg = False, "※画像ファイル・フォルダ・URLを、この画面にＤ＆Ｄしても、処理開始できます。", Message_English_Change(118))
-        Buff = GetWindowLong(Me.ListBox1.Handle, -20)
-        Buff = Buff Or 8192 Or 4096
-        SetWindowLong(Me.ListBox1.Handle, -20, CType(Buff, IntPtr))
+        Buff = GetWindowLong(Me.ListBox1.Handle, GWL_EXSTYLE)
+        Buff = Buff Or WS_EX_RTLREADING Or WS_EX_RIGHT
+        SetWindowLong(Me.ListBox1.Handle, GWL_EXSTYLE, CType(Buff, IntPtr))
 
         ' The background is scaled to the form size at load time only.
         Me.BackgroundImage = New Bitmap(My.Resources.下地データ, Me.Width, Me.Height)

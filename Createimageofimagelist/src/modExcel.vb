@@ -897,7 +897,7 @@ Module modExcel
             If Not zip_file_flg Then
                 thumbnail_Info_str_Get = Path.GetFileName(ImageFileName)
             Else
-                If ImageFileName <> "Span_nullImage_Str" Then
+                If ImageFileName <> Span_nullImage_Str Then
                     thumbnail_Info_str_Get = Path.GetFileName(Path.Combine(desktop_path, copy_fileObject(CInt(ImageFileName)).FullName))
 
                 End If
@@ -907,7 +907,7 @@ Module modExcel
             If Not zip_file_flg Then
                 thumbnail_Info_str_Get = Path.GetFileNameWithoutExtension(ImageFileName)
             Else
-                If ImageFileName <> "Span_nullImage_Str" Then
+                If ImageFileName <> Span_nullImage_Str Then
                     Dim z_img_file = copy_fileObject(CInt(ImageFileName)).FullName
 
                     z_img_file = Path.Combine(desktop_path, z_img_file)

@@ -360,7 +360,7 @@ Load_Ini:
             modExcel.Excel_Shape_Waku_Flg = GetIni("Data", "Excel_Shape_Waku_Flg", CType(0, String), ini_FileName) 'Excel出力時に枠を付ける
 
             Title_Draw_Flg = GetIni("Data", "Title_Draw_Flg", 0, ini_FileName) 'タイトル描画しない=0 描画する =1
-            Title_Draw_Text = GetIni("Data", "Title_Draw_Text", CType("Title", String), ini_FileName) 'タイトルテキスト
+            Title_Draw_Text = GetIni("Data", "Title_Draw_Text", "Title", ini_FileName) 'タイトルテキスト
             Title_Draw_Page = GetIni("Data", "Title_Draw_Page", CType(1, String), ini_FileName) 'タイトル描画しない=0 1ページのみ描画する =1 1ページ目のみのタイトル
             Dim fnCverPDF As New System.Drawing.FontConverter '-- 宣言
             ' Stored as one FontConverter string, unlike thumbnail_Info_font. A missing key gives

@@ -6,7 +6,7 @@ Module modMonotone
         Using g As Graphics = Graphics.FromImage(b)
             Dim Attr As Imaging.ImageAttributes = Nothing
 
-            Call SmoothingMode_Set(CType(g, Graphics))
+            Call SmoothingMode_Set(g)
 
             bf_Monotone_Image(Attr)
             g.DrawImage(Image:=SourceImage,

@@ -135,15 +135,15 @@ Module modThumbnail
                             Using WakuImgFStr_Base As New Bitmap(phw_width - phw * 2, Str_Waku_Height) '幅、高さ
                                 Dim wdthcover As Graphics = Graphics.FromImage(WakuImgFStr_Base)
 
-                                Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_border_color))
-                                    wdthcover.FillRectangle(CType(br, Brush), New Rectangle(0, 0, phw_width - phw * 2, Str_Waku_Height))
+                                Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_border_color))
+                                    wdthcover.FillRectangle(br, New Rectangle(0, 0, phw_width - phw * 2, Str_Waku_Height))
                                 End Using
-                                Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_Info_color))
+                                Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_Info_color))
                                     Using p As New Drawing2D.GraphicsPath
                                         p.AddString(Info_Str, modINI.thumbnail_Info_font.FontFamily,
                                                     CType(modINI.thumbnail_Info_font.Style, Integer),
                                                     modINI.thumbnail_Info_font.Size, New Point(pos_left - phw, 0), StringFormat.GenericDefault)
-                                        wdthcover.FillPath(CType(br, Brush), p)
+                                        wdthcover.FillPath(br, p)
                                         If modINI.thumbnail_Rinkaku_color_width > 0 Then
                                             Using pn As New Pen(modINI.thumbnail_Rinkaku_color, modINI.thumbnail_Rinkaku_color_width)
                                                 wdthcover.DrawPath(pn, p)
@@ -156,15 +156,15 @@ Module modThumbnail
                                 WakuImgFStr_Base.Dispose()
                             End Using
                         Else
-                            Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_border_color))
-                                thumbnail.FillRectangle(CType(br, Brush),
+                            Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_border_color))
+                                thumbnail.FillRectangle(br,
                                                             New Rectangle(phw, thumbnail_pz_height + phw, phw_width - phw * 2, Str_Waku_Height))
                             End Using
-                            Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_Info_color))
+                            Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_Info_color))
                                 Using p As New Drawing2D.GraphicsPath
                                     p.AddString(Info_Str, modINI.thumbnail_Info_font.FontFamily, CType(modINI.thumbnail_Info_font.Style, Integer),
                                                 modINI.thumbnail_Info_font.Size, New Point(pos_left, thumbnail_pz_height + phw + 1), StringFormat.GenericDefault)
-                                    thumbnail.FillPath(CType(br, Brush), p)
+                                    thumbnail.FillPath(br, p)
                                     If modINI.thumbnail_Rinkaku_color_width > 0 Then
                                         thumbnail.DrawPath(New Pen(modINI.thumbnail_Rinkaku_color, modINI.thumbnail_Rinkaku_color_width), p)
                                     End If
@@ -257,7 +257,7 @@ Module modThumbnail
                     If modINI.waku_info_str_Flg = 0 Then
                         Try
                             '白い部分に文字
-                            Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_Info_color))
+                            Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_Info_color))
 
                                 Dim StrSize As SizeF = thumbnail.MeasureString(Info_Str, modINI.thumbnail_Info_font)
                                 Dim stPos As New Point()
@@ -286,7 +286,7 @@ Module modThumbnail
                                 Using p As New Drawing2D.GraphicsPath
                                     p.AddString(Info_Str, modINI.thumbnail_Info_font.FontFamily, CType(modINI.thumbnail_Info_font.Style, Integer),
                                                 modINI.thumbnail_Info_font.Size, stPos, StringFormat.GenericDefault)
-                                    thumbnail.FillPath(CType(br, Brush), p)
+                                    thumbnail.FillPath(br, p)
                                     If modINI.thumbnail_Rinkaku_color_width > 0 Then
                                         thumbnail.DrawPath(New Pen(modINI.thumbnail_Rinkaku_color, modINI.thumbnail_Rinkaku_color_width), p)
                                     End If
@@ -304,11 +304,11 @@ Module modThumbnail
                 If phw > 0 Then
                     If modMovement.Mono_Runtime_Flg = True Then
 
-                        Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_border_color))
-                            thumbnail.FillRectangle(CType(br, Brush), New Rectangle(0, 0, phw_width, phw))
-                            thumbnail.FillRectangle(CType(br, Brush), New Rectangle(0, 0, phw, phw_height))
-                            thumbnail.FillRectangle(CType(br, Brush), New Rectangle(0, phw_height - phw, phw_width, phw))
-                            thumbnail.FillRectangle(CType(br, Brush), New Rectangle(phw_width - phw, 0, phw, phw_height))
+                        Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_border_color))
+                            thumbnail.FillRectangle(br, New Rectangle(0, 0, phw_width, phw))
+                            thumbnail.FillRectangle(br, New Rectangle(0, 0, phw, phw_height))
+                            thumbnail.FillRectangle(br, New Rectangle(0, phw_height - phw, phw_width, phw))
+                            thumbnail.FillRectangle(br, New Rectangle(phw_width - phw, 0, phw, phw_height))
                         End Using
                     Else
                         ' A pen of width phw is centred on its path, so a rectangle inset by phw\2
@@ -364,7 +364,7 @@ Module modThumbnail
     Public Sub bf_thumbnail_image_Get(ByRef thumbnail_image As System.Drawing.Bitmap, ByRef Image_Load_Err_Flg As Boolean, ByVal ImageFileName As String, ByVal thumbnail_Info_str As String)
         Try
             ' This marker gives an empty tile built on the transparent base, with no caption.
-            If ImageFileName = "Span_nullImage_Str" Then
+            If ImageFileName = Span_nullImage_Str Then
                 thumbnail_image = modThumbnail.thumbnail_Image_Get(My.Resources.下地データ_透過_, "")
             ElseIf modWebImage.web_image_check(ImageFileName) = True Then
                 thumbnail_image = thumbnail_Image_Get(modWebImage.NetImageGet_Sub(ImageFileName, Image_Load_Err_Flg), thumbnail_Info_str)
@@ -502,10 +502,10 @@ Module modThumbnail
                 ' division first: for example, height 150 and rate 20 give 15, and rate 25 gives
                 ' 150*12\100 = 18.
                 Dim Str_Waku_Height As Integer = (phw_height * (modINI.Font_Height_Max_Rate \ 2)) \ 100
-                Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.Output_Background_Color))
+                Using br As New SolidBrush(Color.FromArgb(255, modINI.Output_Background_Color))
                     ' Fills only the middle between the two bands. The bands keep the base picture
                     ' until posFilm_Image_Set paints them.
-                    thumbnail.FillRectangle(CType(br, Brush), 0, White_Span_size + Str_Waku_Height + Sen_sizeTB, phw_width, phw_height - (White_Span_size * 2 + Str_Waku_Height * 2 + Sen_sizeTB * 2))
+                    thumbnail.FillRectangle(br, 0, White_Span_size + Str_Waku_Height + Sen_sizeTB, phw_width, phw_height - (White_Span_size * 2 + Str_Waku_Height * 2 + Sen_sizeTB * 2))
                     br.Dispose()
                 End Using
 
@@ -527,14 +527,14 @@ Module modThumbnail
 
                 Using WakuImgFStr_Base As New Bitmap(phw_width, Sen_sizeTB) '幅、高さ
                     Dim wdthcover As Graphics = Graphics.FromImage(WakuImgFStr_Base)
-                    Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_border_color))
-                        wdthcover.FillRectangle(CType(br, Brush), New Rectangle(0, 0, WakuImgFStr_Base.Width, WakuImgFStr_Base.Height))
+                    Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_border_color))
+                        wdthcover.FillRectangle(br, New Rectangle(0, 0, WakuImgFStr_Base.Width, WakuImgFStr_Base.Height))
                     End Using
-                    Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_Info_color))
+                    Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_Info_color))
                         Using p As New Drawing2D.GraphicsPath
                             p.AddString(Info_Str, UseFont.FontFamily, CType(UseFont.Style, Integer),
                                         UseFont.Size, New Point(pos_left - Sen_sizeLR, 1), StringFormat.GenericDefault)
-                            wdthcover.FillPath(CType(br, Brush), p)
+                            wdthcover.FillPath(br, p)
                             If modINI.thumbnail_Rinkaku_color_width > 0 Then
                                 wdthcover.DrawPath(New Pen(modINI.thumbnail_Rinkaku_color, modINI.thumbnail_Rinkaku_color_width), p)
                             End If
@@ -615,9 +615,9 @@ Module modThumbnail
 
                 ' Side borders span only the middle section and are drawn after the picture so
                 ' they cover its edges.
-                Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_border_color))
-                    thumbnail.FillRectangle(CType(br, Brush), New Rectangle(0, White_Span_size + Str_Waku_Height + Sen_sizeTB, Sen_sizeLR, phw_height - (White_Span_size * 2 + Str_Waku_Height * 2 + Sen_sizeTB * 2)))
-                    thumbnail.FillRectangle(CType(br, Brush), New Rectangle(phw_width - Sen_sizeLR, White_Span_size + Str_Waku_Height + Sen_sizeTB, Sen_sizeLR, phw_height - (White_Span_size * 2 + Str_Waku_Height * 2 + Sen_sizeTB * 2)))
+                Using br As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_border_color))
+                    thumbnail.FillRectangle(br, New Rectangle(0, White_Span_size + Str_Waku_Height + Sen_sizeTB, Sen_sizeLR, phw_height - (White_Span_size * 2 + Str_Waku_Height * 2 + Sen_sizeTB * 2)))
+                    thumbnail.FillRectangle(br, New Rectangle(phw_width - Sen_sizeLR, White_Span_size + Str_Waku_Height + Sen_sizeTB, Sen_sizeLR, phw_height - (White_Span_size * 2 + Str_Waku_Height * 2 + Sen_sizeTB * 2)))
                 End Using
                 ' Publishes the band height and its top offset for posFilm_Image_Set and
                 ' BikouRan_Set. They depend only on settings, so every film tile sets the same
@@ -792,7 +792,7 @@ Module modThumbnail
                             posFilm_TopPos = 0
                         End If
 
-                        Using brs As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.thumbnail_border_color))
+                        Using brs As New SolidBrush(Color.FromArgb(255, modINI.thumbnail_border_color))
                             If (modINI.thumbnail_border > 0 AndAlso modINI.waku_info_str_Flg <> 3) Then
 
 
@@ -807,7 +807,7 @@ Module modThumbnail
                                 Dim left As Integer = newthum.Width
                                 Dim Height As Integer = newthum.Height - (posFilm_TopPos + posFilm_HeightSize) * 2
 
-                                Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.Output_Background_Color))
+                                Using br As New SolidBrush(Color.FromArgb(255, modINI.Output_Background_Color))
                                     g.FillRectangle(br, thum.Width, posFilm_TopPos + posFilm_HeightSize, left, Height)
                                     br.Dispose()
                                 End Using
@@ -845,7 +845,7 @@ Module modThumbnail
         ' Skipped for transparent output so the transparent base stays clear. The fill from -50 to
         ' width reaches every edge pixel.
         If modINI.thumbnail_toka_Flg <> 1 OrElse (modINI.Output_Image_Format <> 3 And modINI.Output_Image_Format <> 6) Then
-            Using br As New SolidBrush(Color.FromArgb(CType(255, Integer), modINI.Output_Background_Color))
+            Using br As New SolidBrush(Color.FromArgb(255, modINI.Output_Background_Color))
                 g.FillRectangle(br, -50, -50, width + 50, height + 50)
 
             End Using
